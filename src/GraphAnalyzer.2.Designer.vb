@@ -1,0 +1,54 @@
+Partial Class GraphAnalyzer
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ToolStripContainer1 As System.Windows.Forms.ToolStripContainer
+    Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
+    Friend WithEvents MnuMainFile As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuTextSave As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuTextDelete As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MnuGraphSave As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuGraphDelete As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuGraphDeleteAll As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MnuExit As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuMainXY As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuXYFormula As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuXYColor As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuXYFormulaDelete As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuMainPara As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuMainPolar As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuMainNegative As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuMainOption As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MnuXYAddFormula As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuXYAddColor As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MnuXYRoot As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuXYMax As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuXYMin As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuXYMaxMin As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuXYHenkyokuten As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuXYSessen As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuXYIntegral As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuXYYSeppen As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MnuXYCalcY As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuXYCalcX As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator7 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MnuXYDiffGraph As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuXYDiffRoot As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuXYDiffMaxMin As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator8 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MnuXYCursor As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuParaFormula As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuParaColor As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuParaDelete As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator9 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MnuParaAddFormula As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MnuParaAddColor As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator10 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator11 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MnuParaRootX As System.Windows.Forms.ToolStripMenuItem
+End Class

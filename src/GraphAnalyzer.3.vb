@@ -1,7 +1,6 @@
 Option Explicit On 
 Option Strict On
 
-Imports System.Drawing.Pen
 Imports System.Drawing
 Imports System.Math
 

@@ -430,15 +430,15 @@ Partial Public Class GraphAnalyzer
                 ' the assignment below, so setting YMax first does not alter the span used for
                 ' YMin. With y from -10 to 10 the span is 20: a normal step moves to -8..12 and a
                 ' wide step to 0..20.
-                mypSD.YMax = DrawGraph1.Domain().YMax() + (DrawGraph1.Domain().YMax() - DrawGraph1.Domain().YMin()) / Scale
-                mypSD.YMin = DrawGraph1.Domain().YMin() + (DrawGraph1.Domain().YMax() - DrawGraph1.Domain().YMin()) / Scale
+                mypSD.YMax = DrawGraph1.Domain().YMax + (DrawGraph1.Domain().YMax - DrawGraph1.Domain().YMin) / Scale
+                mypSD.YMin = DrawGraph1.Domain().YMin + (DrawGraph1.Domain().YMax - DrawGraph1.Domain().YMin) / Scale
             Case DrawGraph.EnumScaleMode.LogY, DrawGraph.EnumScaleMode.LogXY
                 ' On a logarithmic y axis the shift is done on log10 values, so the view moves by
                 ' a constant factor. 1..1000 has a log span of 3, so a normal step adds 0.3 and
                 ' gives about 1.995..1995. Both bounds must be positive, since Log10 of zero is
                 ' negative infinity and of a negative number NaN.
-                mypSD.YMax = 10 ^ (Log10(DrawGraph1.Domain().YMax()) + (Log10(DrawGraph1.Domain().YMax()) - Log10(DrawGraph1.Domain().YMin())) / Scale)
-                mypSD.YMin = 10 ^ (Log10(DrawGraph1.Domain().YMin()) + (Log10(DrawGraph1.Domain().YMax()) - Log10(DrawGraph1.Domain().YMin())) / Scale)
+                mypSD.YMax = 10 ^ (Log10(DrawGraph1.Domain().YMax) + (Log10(DrawGraph1.Domain().YMax) - Log10(DrawGraph1.Domain().YMin)) / Scale)
+                mypSD.YMin = 10 ^ (Log10(DrawGraph1.Domain().YMin) + (Log10(DrawGraph1.Domain().YMax) - Log10(DrawGraph1.Domain().YMin)) / Scale)
         End Select
 
         DrawGraph1.Domain = mypSD
@@ -457,11 +457,11 @@ Partial Public Class GraphAnalyzer
 
         Select Case DrawGraph1.ScaleMode
             Case DrawGraph.EnumScaleMode.XY, DrawGraph.EnumScaleMode.LogX
-                mypSD.YMax = DrawGraph1.Domain().YMax() - (DrawGraph1.Domain().YMax() - DrawGraph1.Domain().YMin()) / Scale
-                mypSD.YMin = DrawGraph1.Domain().YMin() - (DrawGraph1.Domain().YMax() - DrawGraph1.Domain().YMin()) / Scale
+                mypSD.YMax = DrawGraph1.Domain().YMax - (DrawGraph1.Domain().YMax - DrawGraph1.Domain().YMin) / Scale
+                mypSD.YMin = DrawGraph1.Domain().YMin - (DrawGraph1.Domain().YMax - DrawGraph1.Domain().YMin) / Scale
             Case DrawGraph.EnumScaleMode.LogY, DrawGraph.EnumScaleMode.LogXY
-                mypSD.YMax = 10 ^ (Log10(DrawGraph1.Domain().YMax) - (Log10(DrawGraph1.Domain().YMax()) - Log10(DrawGraph1.Domain().YMin())) / Scale)
-                mypSD.YMin = 10 ^ (Log10(DrawGraph1.Domain().YMin) - (Log10(DrawGraph1.Domain().YMax()) - Log10(DrawGraph1.Domain().YMin())) / Scale)
+                mypSD.YMax = 10 ^ (Log10(DrawGraph1.Domain().YMax) - (Log10(DrawGraph1.Domain().YMax) - Log10(DrawGraph1.Domain().YMin)) / Scale)
+                mypSD.YMin = 10 ^ (Log10(DrawGraph1.Domain().YMin) - (Log10(DrawGraph1.Domain().YMax) - Log10(DrawGraph1.Domain().YMin)) / Scale)
         End Select
 
         DrawGraph1.Domain = mypSD
@@ -480,11 +480,11 @@ Partial Public Class GraphAnalyzer
 
         Select Case DrawGraph1.ScaleMode
             Case DrawGraph.EnumScaleMode.XY, DrawGraph.EnumScaleMode.LogY
-                mypSD.XMax = DrawGraph1.Domain().XMax() + (DrawGraph1.Domain().XMax() - DrawGraph1.Domain().XMin()) / Scale
-                mypSD.XMin = DrawGraph1.Domain().XMin() + (DrawGraph1.Domain().XMax() - DrawGraph1.Domain().XMin()) / Scale
+                mypSD.XMax = DrawGraph1.Domain().XMax + (DrawGraph1.Domain().XMax - DrawGraph1.Domain().XMin) / Scale
+                mypSD.XMin = DrawGraph1.Domain().XMin + (DrawGraph1.Domain().XMax - DrawGraph1.Domain().XMin) / Scale
             Case DrawGraph.EnumScaleMode.LogX, DrawGraph.EnumScaleMode.LogXY
-                mypSD.XMax = 10 ^ (Log10(DrawGraph1.Domain().XMax()) + (Log10(DrawGraph1.Domain().XMax()) - Log10(DrawGraph1.Domain().XMin())) / Scale)
-                mypSD.XMin = 10 ^ (Log10(DrawGraph1.Domain().XMin()) + (Log10(DrawGraph1.Domain().XMax()) - Log10(DrawGraph1.Domain().XMin())) / Scale)
+                mypSD.XMax = 10 ^ (Log10(DrawGraph1.Domain().XMax) + (Log10(DrawGraph1.Domain().XMax) - Log10(DrawGraph1.Domain().XMin)) / Scale)
+                mypSD.XMin = 10 ^ (Log10(DrawGraph1.Domain().XMin) + (Log10(DrawGraph1.Domain().XMax) - Log10(DrawGraph1.Domain().XMin)) / Scale)
         End Select
 
         DrawGraph1.Domain = mypSD
@@ -504,11 +504,11 @@ Partial Public Class GraphAnalyzer
 
         Select Case DrawGraph1.ScaleMode
             Case DrawGraph.EnumScaleMode.XY, DrawGraph.EnumScaleMode.LogY
-                mypSD.XMax = DrawGraph1.Domain().XMax() - (DrawGraph1.Domain().XMax() - DrawGraph1.Domain().XMin()) / Scale
-                mypSD.XMin = DrawGraph1.Domain().XMin() - (DrawGraph1.Domain().XMax() - DrawGraph1.Domain().XMin()) / Scale
+                mypSD.XMax = DrawGraph1.Domain().XMax - (DrawGraph1.Domain().XMax - DrawGraph1.Domain().XMin) / Scale
+                mypSD.XMin = DrawGraph1.Domain().XMin - (DrawGraph1.Domain().XMax - DrawGraph1.Domain().XMin) / Scale
             Case DrawGraph.EnumScaleMode.LogX, DrawGraph.EnumScaleMode.LogXY
-                mypSD.XMax = 10 ^ (Log10(DrawGraph1.Domain().XMax()) - (Log10(DrawGraph1.Domain().XMax()) - Log10(DrawGraph1.Domain().XMin())) / Scale)
-                mypSD.XMin = 10 ^ (Log10(DrawGraph1.Domain().XMin()) - (Log10(DrawGraph1.Domain().XMax()) - Log10(DrawGraph1.Domain().XMin())) / Scale)
+                mypSD.XMax = 10 ^ (Log10(DrawGraph1.Domain().XMax) - (Log10(DrawGraph1.Domain().XMax) - Log10(DrawGraph1.Domain().XMin)) / Scale)
+                mypSD.XMin = 10 ^ (Log10(DrawGraph1.Domain().XMin) - (Log10(DrawGraph1.Domain().XMax) - Log10(DrawGraph1.Domain().XMin)) / Scale)
         End Select
 
         DrawGraph1.Domain = mypSD
@@ -530,21 +530,21 @@ Partial Public Class GraphAnalyzer
                 ' Each side moves inward by span/Scale, so the range shrinks by 2/Scale of its
                 ' width. -10..10 becomes -9..9 with Scale 20 and -5..5 with Scale 4. Because Scale
                 ' is at least 4, at most half the width is removed and XMin stays below XMax.
-                mypSD.XMax = DrawGraph1.Domain().XMax() - (DrawGraph1.Domain().XMax() - DrawGraph1.Domain().XMin()) / Scale
-                mypSD.XMin = DrawGraph1.Domain().XMin() + (DrawGraph1.Domain().XMax() - DrawGraph1.Domain().XMin()) / Scale
+                mypSD.XMax = DrawGraph1.Domain().XMax - (DrawGraph1.Domain().XMax - DrawGraph1.Domain().XMin) / Scale
+                mypSD.XMin = DrawGraph1.Domain().XMin + (DrawGraph1.Domain().XMax - DrawGraph1.Domain().XMin) / Scale
             Case DrawGraph.EnumScaleMode.LogX, DrawGraph.EnumScaleMode.LogXY
-                mypSD.XMax = 10 ^ (Log10(DrawGraph1.Domain().XMax()) - (Log10(DrawGraph1.Domain().XMax()) - Log10(DrawGraph1.Domain().XMin())) / Scale)
-                mypSD.XMin = 10 ^ (Log10(DrawGraph1.Domain().XMin()) + (Log10(DrawGraph1.Domain().XMax()) - Log10(DrawGraph1.Domain().XMin())) / Scale)
+                mypSD.XMax = 10 ^ (Log10(DrawGraph1.Domain().XMax) - (Log10(DrawGraph1.Domain().XMax) - Log10(DrawGraph1.Domain().XMin)) / Scale)
+                mypSD.XMin = 10 ^ (Log10(DrawGraph1.Domain().XMin) + (Log10(DrawGraph1.Domain().XMax) - Log10(DrawGraph1.Domain().XMin)) / Scale)
         End Select
         ' The y axis is handled in a separate Select because which axis is logarithmic depends on
         ' the mode. LogX keeps y linear and LogY keeps x linear.
         Select Case DrawGraph1.ScaleMode
             Case DrawGraph.EnumScaleMode.XY, DrawGraph.EnumScaleMode.LogX
-                mypSD.YMax = DrawGraph1.Domain().YMax() - (DrawGraph1.Domain().YMax() - DrawGraph1.Domain().YMin()) / Scale
-                mypSD.YMin = DrawGraph1.Domain().YMin() + (DrawGraph1.Domain().YMax() - DrawGraph1.Domain().YMin()) / Scale
+                mypSD.YMax = DrawGraph1.Domain().YMax - (DrawGraph1.Domain().YMax - DrawGraph1.Domain().YMin) / Scale
+                mypSD.YMin = DrawGraph1.Domain().YMin + (DrawGraph1.Domain().YMax - DrawGraph1.Domain().YMin) / Scale
             Case DrawGraph.EnumScaleMode.LogY, DrawGraph.EnumScaleMode.LogXY
-                mypSD.YMax = 10 ^ (Log10(DrawGraph1.Domain().YMax()) - (Log10(DrawGraph1.Domain().YMax()) - Log10(DrawGraph1.Domain().YMin())) / Scale)
-                mypSD.YMin = 10 ^ (Log10(DrawGraph1.Domain().YMin()) + (Log10(DrawGraph1.Domain().YMax()) - Log10(DrawGraph1.Domain().YMin())) / Scale)
+                mypSD.YMax = 10 ^ (Log10(DrawGraph1.Domain().YMax) - (Log10(DrawGraph1.Domain().YMax) - Log10(DrawGraph1.Domain().YMin)) / Scale)
+                mypSD.YMin = 10 ^ (Log10(DrawGraph1.Domain().YMin) + (Log10(DrawGraph1.Domain().YMax) - Log10(DrawGraph1.Domain().YMin)) / Scale)
         End Select
 
         DrawGraph1.Domain = mypSD
@@ -565,19 +565,19 @@ Partial Public Class GraphAnalyzer
             Case DrawGraph.EnumScaleMode.XY, DrawGraph.EnumScaleMode.LogY
                 ' Each side moves outward by span/Scale. -10..10 becomes -11..11 with Scale 20 and
                 ' -15..15 with Scale 4.
-                mypSD.XMax = DrawGraph1.Domain().XMax() + (DrawGraph1.Domain().XMax() - DrawGraph1.Domain().XMin()) / Scale
-                mypSD.XMin = DrawGraph1.Domain().XMin() - (DrawGraph1.Domain().XMax() - DrawGraph1.Domain().XMin()) / Scale
+                mypSD.XMax = DrawGraph1.Domain().XMax + (DrawGraph1.Domain().XMax - DrawGraph1.Domain().XMin) / Scale
+                mypSD.XMin = DrawGraph1.Domain().XMin - (DrawGraph1.Domain().XMax - DrawGraph1.Domain().XMin) / Scale
             Case DrawGraph.EnumScaleMode.LogX, DrawGraph.EnumScaleMode.LogXY
-                mypSD.XMax = 10 ^ (Log10(DrawGraph1.Domain().XMax()) + (Log10(DrawGraph1.Domain().XMax()) - Log10(DrawGraph1.Domain().XMin())) / Scale)
-                mypSD.XMin = 10 ^ (Log10(DrawGraph1.Domain().XMin()) - (Log10(DrawGraph1.Domain().XMax()) - Log10(DrawGraph1.Domain().XMin())) / Scale)
+                mypSD.XMax = 10 ^ (Log10(DrawGraph1.Domain().XMax) + (Log10(DrawGraph1.Domain().XMax) - Log10(DrawGraph1.Domain().XMin)) / Scale)
+                mypSD.XMin = 10 ^ (Log10(DrawGraph1.Domain().XMin) - (Log10(DrawGraph1.Domain().XMax) - Log10(DrawGraph1.Domain().XMin)) / Scale)
         End Select
         Select Case DrawGraph1.ScaleMode
             Case DrawGraph.EnumScaleMode.XY, DrawGraph.EnumScaleMode.LogX
-                mypSD.YMax = DrawGraph1.Domain().YMax() + (DrawGraph1.Domain().YMax() - DrawGraph1.Domain().YMin()) / Scale
-                mypSD.YMin = DrawGraph1.Domain().YMin() - (DrawGraph1.Domain().YMax() - DrawGraph1.Domain().YMin()) / Scale
+                mypSD.YMax = DrawGraph1.Domain().YMax + (DrawGraph1.Domain().YMax - DrawGraph1.Domain().YMin) / Scale
+                mypSD.YMin = DrawGraph1.Domain().YMin - (DrawGraph1.Domain().YMax - DrawGraph1.Domain().YMin) / Scale
             Case DrawGraph.EnumScaleMode.LogY, DrawGraph.EnumScaleMode.LogXY
-                mypSD.YMax = 10 ^ (Log10(DrawGraph1.Domain().YMax()) + (Log10(DrawGraph1.Domain().YMax()) - Log10(DrawGraph1.Domain().YMin())) / Scale)
-                mypSD.YMin = 10 ^ (Log10(DrawGraph1.Domain().YMin()) - (Log10(DrawGraph1.Domain().YMax()) - Log10(DrawGraph1.Domain().YMin())) / Scale)
+                mypSD.YMax = 10 ^ (Log10(DrawGraph1.Domain().YMax) + (Log10(DrawGraph1.Domain().YMax) - Log10(DrawGraph1.Domain().YMin)) / Scale)
+                mypSD.YMin = 10 ^ (Log10(DrawGraph1.Domain().YMin) - (Log10(DrawGraph1.Domain().YMax) - Log10(DrawGraph1.Domain().YMin)) / Scale)
         End Select
 
         DrawGraph1.Domain = mypSD

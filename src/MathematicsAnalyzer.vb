@@ -9,4 +9,10 @@ Public Class MathematicsAnalyzer
         myFormUnit.Show()
     End Sub
 
+    'グラフ解析を開く
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+        Dim myGraphAnalyzer As New GraphAnalyzer
+        myGraphAnalyzer.Show()
+    End Sub
+
 End Class

@@ -491,7 +491,7 @@ Partial Public Class GraphAnalyzer
         myFormulaParaY.MakeF("")
 
         ReDraw()
-        XYEnable(False)
+        ParaEnable(False)
 
     End Sub
 

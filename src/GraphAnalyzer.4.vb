@@ -250,7 +250,7 @@ Partial Public Class GraphAnalyzer
         myFormulaPolar.MakeF("")
         StatusBarPanelFormulaPolar.Text = ""
         ReDraw()
-        XYEnable(False)
+        PolarEnable(False)
     End Sub
 
 

@@ -10,6 +10,7 @@ Friend Class DialogAnswerer
     Implements IDisposable
 
     Private ReadOnly myAnswers As New Queue(Of Object)
+    Private ReadOnly myHandled As New HashSet(Of Form)
     Private WithEvents myTimer As New Timer With {.Interval = 20}
     Public MessageCount As Integer
 
@@ -22,19 +23,21 @@ Friend Class DialogAnswerer
 
     Private Sub Tick(sender As Object, e As EventArgs) Handles myTimer.Tick
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-            If Not f.Visible Then Continue For
+            If Not f.Visible OrElse myHandled.Contains(f) Then Continue For
+            ' Each answer is posted, so that a message box it opens is met by a later tick.
             If TypeOf f Is FormInputBox Then
+                myHandled.Add(f)
                 Dim box = DirectCast(f, FormInputBox)
                 Dim a = myAnswers.Dequeue()
-                If a Is Nothing Then
-                    box.ButtonCancel.PerformClick()
-                Else
-                    box.TextBox1.Text = CStr(a)
-                    box.ButtonOK.PerformClick()
-                End If
+                If a IsNot Nothing Then box.TextBox1.Text = CStr(a)
+                Dim button = If(a Is Nothing, box.ButtonCancel, box.ButtonOK)
+                box.BeginInvoke(New Action(AddressOf button.PerformClick))
             ElseIf TypeOf f Is FormOption Then
-                DirectCast(myAnswers.Dequeue(), Action(Of FormOption))(DirectCast(f, FormOption))
+                myHandled.Add(f)
+                Dim answer = DirectCast(myAnswers.Dequeue(), Action(Of FormOption))
+                f.BeginInvoke(New Action(Sub() answer(DirectCast(f, FormOption))))
             ElseIf f.GetType().Name.Contains("MessageBox") Then
+                myHandled.Add(f)
                 MessageCount += 1
                 f.Close()
             End If
@@ -134,6 +137,99 @@ Public Class GraphAnalyzerTests
         End Using
         Assert.Equal(2, answers.MessageCount)
         Assert.False(g.MnuXYRoot.Enabled)
+        Assert.Equal("", g.StatusBarPanelFormulaXY.Text)
+    End Sub
+    <Fact>
+    Public Sub ParametricGraphJobs()
+        Run(g.MnuParaFormula, "cos(t)", "sin(t)")
+        Assert.True(g.MnuParaRootX.Enabled)
+        Assert.True(CountPixels(Drawing.Color.Blue) > 100)
+        Dim pi = Math.PI
+        Near({pi, 2 * pi}, Values(Run(g.MnuParaRootX), "t"), 5)
+        Near({pi / 2, 3 * pi / 2}, Values(Run(g.MnuParaRootY), "t"), 5)
+        Near({pi}, Values(Run(g.MnuParaXMin), "t"), 4)
+        Near({pi / 2}, Values(Run(g.MnuParaYMax), "t"), 4)
+        Near({3 * pi / 2}, Values(Run(g.MnuParaYMin), "t"), 4)
+        Near({pi / 2, 3 * pi / 2}, Values(Run(g.MnuParaYMaxMin), "t"), 4)
+        Dim t = Run(g.MnuParaCalcFromT, "0")
+        Near({1}, Values(t, "x")) : Near({0}, Values(t, "y"))
+        Near({pi / 2, 3 * pi / 2}, Values(Run(g.MnuParaCalcY, "0"), "t"), 5)
+        Run(g.MnuParaAddFormula, "2*cos(t)", "2*sin(t)")
+        Assert.True(CountPixels(Drawing.Color.Red) > 100)
+        Run(g.MnuParaDelete)
+        Assert.Equal("", g.StatusBarPanelFormulaParaX.Text)
+        Assert.False(g.MnuParaRootX.Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub PolarGraphJobs()
+        Run(g.MnuPolarFormula, "1+cos(t)")
+        Assert.True(CountPixels(Drawing.Color.Blue) > 100)
+        Dim pi = Math.PI
+        Near({pi}, Values(Run(g.MnuPolarOrigin), "t"), 3)
+        Near({pi / 2, pi, 3 * pi / 2}, Values(Run(g.MnuPolarRootY), "t"), 5)
+        Dim t = Run(g.MnuPolarXMax)
+        Near({pi, 2 * pi}, Values(t, "t"), 4) : Near({0, 2}, Values(t, "r"), 6)
+        Near({2 * pi / 3, 4 * pi / 3}, Values(Run(g.MnuPolarXMin), "t"), 4)
+        Near({pi / 3, 5 * pi / 3}, Values(Run(g.MnuPolarYMaxMin), "t"), 4)
+        Near({2}, Values(Run(g.MnuPolarCalcR, "0"), "r"))
+        Near({pi / 2, 3 * pi / 2}, Values(Run(g.MnuPolarCalcT, "1"), "t"), 5)
+        Assert.True(CountPixels(Drawing.Color.Green) > 20)
+        Run(g.MnuPolarDelete)
+        Assert.False(g.MnuPolarRootX.Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub ImplicitGraphOutlinesACircle()
+        Run(g.MnuNegativeAddFormula, "x^2+y^2-9")
+        Assert.True(CountPixels(Drawing.Color.Red) > 100)
+    End Sub
+
+    <Fact>
+    Public Sub OptionsSetDegreesAndRefuseABadDomain()
+        Dim refused = False
+        Run(g.MnuOptionOption, New Action(Of FormOption)(
+            Sub(f)
+                f.TextBoxXMin.Text = "5"
+                f.TextBoxXMax.Text = "1"
+                f.ButtonOK.PerformClick()
+                refused = f.Visible
+                f.TextBoxXMin.Text = "-200"
+                f.TextBoxXMax.Text = "200"
+                f.TextBoxXStep.Text = "50"
+                f.RadioButtonDeg.Checked = True
+                f.ButtonOK.PerformClick()
+            End Sub))
+        Assert.True(refused)
+        Assert.Equal(200.0, g.DrawGraph1.Domain.XMax)
+        Run(g.MnuXYFormula, "sin(x)")
+        Near({-180, 0, 180}, Values(Run(g.MnuXYRoot), "x"))
+        ' A log scale resets the domain and opens the dialog; Cancel keeps the rest.
+        Run(g.MnuOptionScaleLogY, New Action(Of FormOption)(Sub(f) f.ButtonCancel.PerformClick()))
+        Assert.Equal(DrawGraph.EnumScaleMode.LogY, g.DrawGraph1.ScaleMode)
+        Assert.Equal(0.1, g.DrawGraph1.Domain.YMin)
+        Assert.True(g.ToolBarLogY.Checked And g.MnuOptionScaleLogY.Checked And Not g.ToolBarXY.Checked)
+    End Sub
+
+    <Fact>
+    Public Sub ParametersMoveAndScaleTheView()
+        g.MnuOptionAB.PerformClick()
+        Assert.True(g.Panel1.Enabled)
+        Run(g.MnuXYFormula, "a*x+b")
+        g.Button1.PerformClick()
+        g.Button3.PerformClick()
+        Assert.Equal("1", g.TextBox4.Text)
+        Near({-1}, Values(Run(g.MnuXYRoot), "x"))
+        g.MnuOptionRight.PerformClick()
+        Assert.Equal(-6.4, g.DrawGraph1.Domain.XMin, 9)
+        g.MnuOptionBroaderXY.PerformClick()
+        Assert.Equal(8.8, g.DrawGraph1.Domain.XMax, 9)
+        g.MnuOptionOpacity.PerformClick()
+        Assert.Equal(0.75, g.Opacity)
+        Using answers As New DialogAnswerer()
+            g.MnuOptionAB.PerformClick()
+            Application.DoEvents()
+        End Using
         Assert.Equal("", g.StatusBarPanelFormulaXY.Text)
     End Sub
 End Class

@@ -131,13 +131,15 @@ Public Class GraphAnalyzerTests
 
     <Fact>
     Public Sub BadFormulaShowsTheMessageAndAsksAgain()
+        Run(g.MnuXYFormula, "x^2")
         Dim answers As New DialogAnswerer("x+", "abc", Nothing)
         Using answers
             g.MnuXYFormula.PerformClick()
         End Using
         Assert.Equal(2, answers.MessageCount)
-        Assert.False(g.MnuXYRoot.Enabled)
-        Assert.Equal("", g.StatusBarPanelFormulaXY.Text)
+        ' Cancel puts the previous formula back.
+        Assert.Equal("y= x^2", g.StatusBarPanelFormulaXY.Text)
+        Near({4}, Values(Run(g.MnuXYCalcY, "2"), "y"))
     End Sub
     <Fact>
     Public Sub ParametricGraphJobs()
@@ -220,9 +222,9 @@ Public Class GraphAnalyzerTests
         g.Button3.PerformClick()
         Assert.Equal("1", g.TextBox4.Text)
         Near({-1}, Values(Run(g.MnuXYRoot), "x"))
-        g.MnuOptionRight.PerformClick()
+        g.ToolBarRight.PerformClick()
         Assert.Equal(-6.4, g.DrawGraph1.Domain.XMin, 9)
-        g.MnuOptionBroaderXY.PerformClick()
+        g.ToolBarBroaderXY.PerformClick()
         Assert.Equal(8.8, g.DrawGraph1.Domain.XMax, 9)
         g.MnuOptionOpacity.PerformClick()
         Assert.Equal(0.75, g.Opacity)

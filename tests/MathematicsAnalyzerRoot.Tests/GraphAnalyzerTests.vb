@@ -127,6 +127,11 @@ Public Class GraphAnalyzerTests
         Near({0}, Values(t, "x"), 4) : Near({-3}, Values(t, "y"), 4)
         Run(g.MnuXYDiffGraph)
         Assert.True(CountPixels(Drawing.Color.Gold) > 100)
+        Run(g.MnuXYAddFormula, "x^2")
+        Assert.True(CountPixels(Drawing.Color.Red) > 100)
+        Run(g.MnuXYFormulaDelete)
+        Assert.Equal(0, CountPixels(Drawing.Color.Blue))
+        Assert.False(g.MnuXYRoot.Enabled)
     End Sub
 
     <Fact>

@@ -47,6 +47,8 @@ Public Class Calcima
     Public Shared Function Tan(ByVal value As ComplexNumber, ByVal isComplexNumber As Boolean) As ComplexNumber
         If isComplexNumber Then
             Return Sin(value, isComplexNumber) / Cos(value, isComplexNumber)
+        ElseIf value.Imaginary <> 0 Then
+            Return New ComplexNumber(Double.NaN, Double.NaN)
         Else
             Return New ComplexNumber(Math.Tan(value.Real), 0)
         End If

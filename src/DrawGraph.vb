@@ -429,7 +429,7 @@ Public Class DrawGraph
                             Try
                                 root = equationSolver.Solve(f, x0, Me.myDomain.YMin)
                                 If Double.IsNaN(root) = False Then
-                                    If x0 > root And root > x1 Then
+                                    If x0 < root And root < x1 Then
                                         g.DrawLine(p, XPixel(x0), YPixel(y0), _
                                         XPixel(root), YPixel(Me.myDomain.YMin))
                                         b = True
@@ -438,7 +438,7 @@ Public Class DrawGraph
                                 If b = False Then
                                     root = equationSolver.Solve(f, x0, Me.myDomain.YMax)
                                     If Double.IsNaN(root) = False Then
-                                        If x0 > root And root > x1 Then
+                                        If x0 < root And root < x1 Then
                                             g.DrawLine(p, XPixel(x0), YPixel(y0), _
                                             XPixel(root), YPixel(Me.myDomain.YMax))
                                             b = True
@@ -460,7 +460,7 @@ Public Class DrawGraph
                             If y1 > Me.myDomain.YMin And y1 < Me.myDomain.YMax Then
                                 root = equationSolver.Solve(f, x1, Me.myDomain.YMin)
                                 If Double.IsNaN(root) = False Then
-                                    If x0 > root And root > x1 Then
+                                    If x0 < root And root < x1 Then
                                         g.DrawLine(p, XPixel(x1), YPixel(y1), _
                                         XPixel(root), YPixel(Me.myDomain.YMin))
                                         b = True
@@ -469,7 +469,7 @@ Public Class DrawGraph
                                 If b = False Then
                                     root = equationSolver.Solve(f, x1, Me.myDomain.YMax)
                                     If Double.IsNaN(root) = False Then
-                                        If x0 > root And root > x1 Then
+                                        If x0 < root And root < x1 Then
                                             g.DrawLine(p, XPixel(x1), YPixel(y1), _
                                             XPixel(root), YPixel(Me.myDomain.YMax))
                                             b = True
@@ -839,9 +839,12 @@ Public Class DrawGraph
                 End Select
             Next Y
         Next X
+        Dim oldImage As Image = PictureBox1.Image
         PictureBox1.Image = MyBitmap
         ' g must be rebound to the new bitmap. Otherwise later Draw calls would paint on the image
         ' that was just replaced.
+        g.Dispose()
+        oldImage.Dispose()
         g = Graphics.FromImage(PictureBox1.Image)
         Me.Refresh()
     End Sub
@@ -911,9 +914,14 @@ Public Class DrawGraph
         If PictureBox1.Width > 0 And PictureBox1.Height > 0 Then
             ' Every clear replaces the bitmap and g, so everything drawn before is lost. Nothing
             ' is kept to redraw it.
+            Dim oldImage As Image = PictureBox1.Image
             PictureBox1.Image = New Bitmap(PictureBox1.Width, PictureBox1.Height)
+            If g IsNot Nothing Then g.Dispose()
+            If oldImage IsNot Nothing Then oldImage.Dispose()
             g = Graphics.FromImage(PictureBox1.Image)
-            g.FillRectangle(New SolidBrush(myColorBack), 0, 0, PictureBox1.Width, PictureBox1.Height)
+            Using backBrush As New SolidBrush(myColorBack)
+                g.FillRectangle(backBrush, 0, 0, PictureBox1.Width, PictureBox1.Height)
+            End Using
             ' The axes are drawn at y = 0 and x = 0. On a log axis zero has no pixel, so XPixel or
             ' YPixel returns 0 and the line lands on the left or top edge.
             g.DrawLine(Pens.Black, Me.XPixel(Me.myDomain.XMin), Me.YPixel(0), Me.XPixel(Me.myDomain.XMax), Me.YPixel(0))

@@ -393,6 +393,7 @@ Partial Public Class GraphAnalyzer
             ' any zoom.
             DrawGraph1.DrawSingleLine(0, DrawGraph1.YPixelInverse(DrawGraph1.YPixel(0) - 1), _
                                             0, DrawGraph1.YPixelInverse(DrawGraph1.YPixel(0) + 2), myPen)
+            myPen.Dispose()
         End If
     End Sub
 

@@ -398,6 +398,7 @@ Partial Public Class GraphAnalyzer
     ''' </summary>
     Private Sub ColoringXY(ByVal answer() As Double, ByVal onGraph As Boolean, ByVal number As Boolean, ByVal f As FofX)
         Dim PenRed3 As New System.Drawing.Pen(System.Drawing.Color.Red, 3)
+        Dim FontLabel As New System.Drawing.Font(System.Drawing.FontFamily.GenericSerif, 10)
         Dim IndexK As Integer
         For IndexK = 0 To answer.Length - 1
             If number Then
@@ -409,21 +410,23 @@ Partial Public Class GraphAnalyzer
                     DrawGraph1.DrawSingleLine(answer(IndexK), DrawGraph1.YPixelInverse(DrawGraph1.YPixel(f.CalcF(answer(IndexK))) - 1), answer(IndexK), DrawGraph1.YPixelInverse(DrawGraph1.YPixel(f.CalcF(answer(IndexK))) + 2), PenRed3)
                     ' The label sits 3 pixels right of and 12 pixels above the point. number shows
                     ' the 1-based index; otherwise the value itself is shown.
-                    DrawGraph1.DrawString(CStr(IndexK + 1), New System.Drawing.Font(System.Drawing.FontFamily.GenericSerif, 10), System.Drawing.Brushes.Red, CInt(DrawGraph1.XPixel(answer(IndexK)) + 3), CInt(DrawGraph1.YPixel(f.CalcF(answer(IndexK))) - 12))
+                    DrawGraph1.DrawString(CStr(IndexK + 1), FontLabel, System.Drawing.Brushes.Red, CInt(DrawGraph1.XPixel(answer(IndexK)) + 3), CInt(DrawGraph1.YPixel(f.CalcF(answer(IndexK))) - 12))
                 Else
                     DrawGraph1.DrawSingleLine(answer(IndexK), DrawGraph1.YPixelInverse(DrawGraph1.YPixel(0) - 1), answer(IndexK), DrawGraph1.YPixelInverse(DrawGraph1.YPixel(0) + 2), PenRed3)
-                    DrawGraph1.DrawString(CStr(IndexK + 1), New System.Drawing.Font(System.Drawing.FontFamily.GenericSerif, 10), System.Drawing.Brushes.Red, CInt(DrawGraph1.XPixel(answer(IndexK)) + 3), CInt(DrawGraph1.YPixel(0) - 12))
+                    DrawGraph1.DrawString(CStr(IndexK + 1), FontLabel, System.Drawing.Brushes.Red, CInt(DrawGraph1.XPixel(answer(IndexK)) + 3), CInt(DrawGraph1.YPixel(0) - 12))
                 End If
             Else
                 If onGraph Then
                     DrawGraph1.DrawSingleLine(answer(IndexK), DrawGraph1.YPixelInverse(DrawGraph1.YPixel(f.CalcF(answer(IndexK))) - 1), answer(IndexK), DrawGraph1.YPixelInverse(DrawGraph1.YPixel(f.CalcF(answer(IndexK))) + 2), PenRed3)
-                    DrawGraph1.DrawString(CStr(answer(IndexK)), New System.Drawing.Font(System.Drawing.FontFamily.GenericSerif, 10), System.Drawing.Brushes.Red, CInt(DrawGraph1.XPixel(answer(IndexK)) + 3), CInt(DrawGraph1.YPixel(f.CalcF(answer(IndexK))) - 12))
+                    DrawGraph1.DrawString(CStr(answer(IndexK)), FontLabel, System.Drawing.Brushes.Red, CInt(DrawGraph1.XPixel(answer(IndexK)) + 3), CInt(DrawGraph1.YPixel(f.CalcF(answer(IndexK))) - 12))
                 Else
                     DrawGraph1.DrawSingleLine(answer(IndexK), DrawGraph1.YPixelInverse(DrawGraph1.YPixel(0) - 1), answer(IndexK), DrawGraph1.YPixelInverse(DrawGraph1.YPixel(0) + 2), PenRed3)
-                    DrawGraph1.DrawString(CStr(answer(IndexK)), New System.Drawing.Font(System.Drawing.FontFamily.GenericSerif, 10), System.Drawing.Brushes.Red, CInt(DrawGraph1.XPixel(answer(IndexK)) + 3), CInt(DrawGraph1.YPixel(0) - 12))
+                    DrawGraph1.DrawString(CStr(answer(IndexK)), FontLabel, System.Drawing.Brushes.Red, CInt(DrawGraph1.XPixel(answer(IndexK)) + 3), CInt(DrawGraph1.YPixel(0) - 12))
                 End If
             End If
         Next
+        PenRed3.Dispose()
+        FontLabel.Dispose()
     End Sub
 #End Region
 
@@ -434,16 +437,19 @@ Partial Public Class GraphAnalyzer
     ''' </summary>
     Private Sub ColoringPara(ByVal answer() As Double, ByVal number As Boolean)
         Dim PenRed3 As New System.Drawing.Pen(System.Drawing.Color.Red, 3)
+        Dim FontLabel As New System.Drawing.Font(System.Drawing.FontFamily.GenericSerif, 10)
         Dim IndexK As Integer
         For IndexK = 0 To answer.Length - 1
             If number Then
                 DrawGraph1.DrawSingleLine(myFormulaParaX.CalcF(answer(IndexK)), DrawGraph1.YPixelInverse(DrawGraph1.YPixel(myFormulaParaY.CalcF(answer(IndexK))) - 1), myFormulaParaX.CalcF(answer(IndexK)), DrawGraph1.YPixelInverse(DrawGraph1.YPixel(myFormulaParaY.CalcF(answer(IndexK))) + 2), PenRed3)
-                DrawGraph1.DrawString(CStr(IndexK + 1), New System.Drawing.Font(System.Drawing.FontFamily.GenericSerif, 10), System.Drawing.Brushes.Red, CInt(DrawGraph1.XPixel(myFormulaParaX.CalcF(answer(IndexK))) + 3), CInt(DrawGraph1.YPixel(myFormulaParaY.CalcF(answer(IndexK))) - 12))
+                DrawGraph1.DrawString(CStr(IndexK + 1), FontLabel, System.Drawing.Brushes.Red, CInt(DrawGraph1.XPixel(myFormulaParaX.CalcF(answer(IndexK))) + 3), CInt(DrawGraph1.YPixel(myFormulaParaY.CalcF(answer(IndexK))) - 12))
             Else
                 DrawGraph1.DrawSingleLine(myFormulaParaX.CalcF(answer(IndexK)), DrawGraph1.YPixelInverse(DrawGraph1.YPixel(myFormulaParaY.CalcF(answer(IndexK))) - 1), myFormulaParaX.CalcF(answer(IndexK)), DrawGraph1.YPixelInverse(DrawGraph1.YPixel(myFormulaParaY.CalcF(answer(IndexK))) + 2), PenRed3)
-                DrawGraph1.DrawString(CStr(answer(IndexK)), New System.Drawing.Font(System.Drawing.FontFamily.GenericSerif, 10), System.Drawing.Brushes.Red, CInt(DrawGraph1.XPixel(myFormulaParaX.CalcF(answer(IndexK))) + 3), CInt(DrawGraph1.YPixel(myFormulaParaY.CalcF(answer(IndexK))) - 12))
+                DrawGraph1.DrawString(CStr(answer(IndexK)), FontLabel, System.Drawing.Brushes.Red, CInt(DrawGraph1.XPixel(myFormulaParaX.CalcF(answer(IndexK))) + 3), CInt(DrawGraph1.YPixel(myFormulaParaY.CalcF(answer(IndexK))) - 12))
             End If
         Next
+        PenRed3.Dispose()
+        FontLabel.Dispose()
     End Sub
 #End Region
 
@@ -454,16 +460,19 @@ Partial Public Class GraphAnalyzer
     ''' </summary>
     Private Sub ColoringPolar(ByVal answer() As Double, ByVal number As Boolean, ByVal fx As FofX, ByVal fy As FofX)
         Dim PenRed3 As New System.Drawing.Pen(System.Drawing.Color.Red, 3)
+        Dim FontLabel As New System.Drawing.Font(System.Drawing.FontFamily.GenericSerif, 10)
         Dim IndexK As Integer
         For IndexK = 0 To answer.Length - 1
             If number Then
                 DrawGraph1.DrawSingleLine(fx.CalcF(answer(IndexK)), DrawGraph1.YPixelInverse(DrawGraph1.YPixel(fy.CalcF(answer(IndexK))) - 1), fx.CalcF(answer(IndexK)), DrawGraph1.YPixelInverse(DrawGraph1.YPixel(fy.CalcF(answer(IndexK))) + 2), PenRed3)
-                DrawGraph1.DrawString(CStr(IndexK + 1), New System.Drawing.Font(System.Drawing.FontFamily.GenericSerif, 10), System.Drawing.Brushes.Red, CInt(DrawGraph1.XPixel(fx.CalcF(answer(IndexK))) + 3), CInt(DrawGraph1.YPixel(fy.CalcF(answer(IndexK))) - 12))
+                DrawGraph1.DrawString(CStr(IndexK + 1), FontLabel, System.Drawing.Brushes.Red, CInt(DrawGraph1.XPixel(fx.CalcF(answer(IndexK))) + 3), CInt(DrawGraph1.YPixel(fy.CalcF(answer(IndexK))) - 12))
             Else
                 DrawGraph1.DrawSingleLine(fx.CalcF(answer(IndexK)), DrawGraph1.YPixelInverse(DrawGraph1.YPixel(fy.CalcF(answer(IndexK))) - 1), fx.CalcF(answer(IndexK)), DrawGraph1.YPixelInverse(DrawGraph1.YPixel(fy.CalcF(answer(IndexK))) + 2), PenRed3)
-                DrawGraph1.DrawString(CStr(answer(IndexK)), New System.Drawing.Font(System.Drawing.FontFamily.GenericSerif, 10), System.Drawing.Brushes.Red, CInt(DrawGraph1.XPixel(fx.CalcF(answer(IndexK))) + 3), CInt(DrawGraph1.YPixel(fy.CalcF(answer(IndexK))) - 12))
+                DrawGraph1.DrawString(CStr(answer(IndexK)), FontLabel, System.Drawing.Brushes.Red, CInt(DrawGraph1.XPixel(fx.CalcF(answer(IndexK))) + 3), CInt(DrawGraph1.YPixel(fy.CalcF(answer(IndexK))) - 12))
             End If
         Next
+        PenRed3.Dispose()
+        FontLabel.Dispose()
     End Sub
 #End Region
 

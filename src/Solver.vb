@@ -103,7 +103,7 @@ Public NotInheritable Class Solver
             Return mySolveEpsilon
         End Get
         Set(ByVal Value As Double)
-            If Value < 0 Then ThrowExceptionBoolean(11) : Exit Property
+            If Value <= 0 Then ThrowExceptionBoolean(11) : Exit Property
             mySolveEpsilon = Value
         End Set
     End Property
@@ -325,13 +325,14 @@ Public NotInheritable Class Solver
                 Try
                     'Solveする．
                     ans = Solve(f, start)
-                    f.IsThrowException = isThrowExceptionTemporary
                     If direction = EnumDirection.Up Then
                         If ans > minX And ans < start Then
+                            f.IsThrowException = isThrowExceptionTemporary
                             Return ans
                         End If
                     Else
                         If ans < minX And ans > start Then
+                            f.IsThrowException = isThrowExceptionTemporary
                             Return ans
                         End If
                     End If
@@ -354,13 +355,14 @@ Public NotInheritable Class Solver
                     Try
                         'Solveする．
                         ans = Solve(f, start)
-                        f.IsThrowException = isThrowExceptionTemporary
                         If direction = EnumDirection.Up Then
                             If ans > minX And ans < start Then
+                                f.IsThrowException = isThrowExceptionTemporary
                                 Return ans
                             End If
                         Else
                             If ans < minX And ans > start Then
+                                f.IsThrowException = isThrowExceptionTemporary
                                 Return ans
                             End If
                         End If
@@ -491,8 +493,9 @@ Public NotInheritable Class Solver
         Try
             ans = Me.Root(fff, startPoint, endPoint, direction)
         Catch ex As SolverException
-            ' Only "no root" (23) is mapped to 50 here.
+            ' "No root" (23) becomes 50; any other error is passed on.
             If ex.ErrorNumber = 23 Then Return ThrowExceptionDouble(50)
+            Return ThrowExceptionDouble(ex.ErrorNumber)
         End Try
 
         Return ans

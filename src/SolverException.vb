@@ -23,7 +23,7 @@ Public NotInheritable Class SolverException : Inherits BaseFofXException
             Case 10
                 Return "最大回数は正の値でなければなりません。(Solve)"
             Case 11
-                Return "Epsilonが負ではいけません。(Solve)"
+                Return "Epsilonは正の値でなければなりません。(Solve)"
             Case 12
                 Return "EqualZeroが負ではいけません。(Solve)"
             Case 20

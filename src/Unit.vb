@@ -142,7 +142,7 @@ Public Class Unit
     Public Const VolumeGallonAm As Double = 0.003785
     Public Const VolumeBushelEng As Double = 0.03635
     Public Const VolumeBushelAm As Double = 0.03524
-    Public Const VolumeBarrel As Double = 159
+    Public Const VolumeBarrel As Double = 0.159
     ''' <summary>
     ''' GrossTon is 100 cubic feet, 100 × 0.3048³ ≈ 2.8317 m³.
     ''' </summary>

@@ -105,6 +105,20 @@ Public Class SolverTests
         Dim g As New FofX
         Assert.Equal(2, Assert.Throws(Of SolverException)(Function() s.IntegralSimpson(g, 0, 1)).ErrorNumber)
         Assert.Equal(22, Assert.Throws(Of SolverException)(Function() s.Root(g, 0, 1, Solver.EnumDirection.Up)).ErrorNumber)
+        ' MaxMin passes on errors other than "no root", so MaxMins ends instead of listing 0.
+        g.IsThrowException = False
+        Assert.Equal(22, Assert.Throws(Of SolverException)(Function() s.MaxMin(g, 0, 1, Solver.EnumDirection.Up)).ErrorNumber)
+    End Sub
+
+    <Fact>
+    Public Sub RootKeepsTheFormulasExceptionsOffForTheWholeScan()
+        Dim f As New FofX
+        f.SetProperty(True, True, FofX.EnumTrigonometricalType.Rad, "x", "x", FofX.EnumFunctionMode.One)
+        ' Newton from the sample just left of the double root at 1 lands right of that sample, so
+        ' the scan goes on through the undefined stretch 1.5 < x < 1.6 to the root at 2.
+        f.MakeF("(x-1)^2*(x-2)+0*ln((x-1.5)*(x-1.6))")
+        Assert.Equal(2.0, New Solver().Root(f, 0.0007, 3, Solver.EnumDirection.Up), 6)
+        Assert.True(f.IsThrowException)
     End Sub
 
 End Class
@@ -136,6 +150,26 @@ Public Class DrawGraphTests
             Assert.True(near(275, 150)) : Assert.True(near(125, 150)) : Assert.True(near(200, 75)) : Assert.True(near(200, 225))
             Assert.NotEqual(red, bmp.GetPixel(200, 120).ToArgb())
             Assert.Throws(Of DrawGraphException)(Sub() g.DrawXY("x+"))
+        Finally
+            host.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub LogYDrawsACurveThatCrossesZeroDownToTheBottomEdge()
+        Dim host As Form = Nothing
+        Dim g = Shown(host)
+        Try
+            g.ScaleMode = DrawGraph.EnumScaleMode.LogY
+            Dim d = g.Domain
+            d.InitializeLogY()
+            g.Domain = d
+            ' Both curves are at 0.1 (the bottom edge) at x = 0.999 or 1.001, pixel column 225.
+            For Each formula In New String() {"100*(1-x)", "100*(x-1)"}
+                g.DrawXY(formula)
+                Dim bmp = CType(g.Image, Drawing.Bitmap)
+                Assert.True(Enumerable.Range(222, 7).Any(Function(px) bmp.GetPixel(px, 298).ToArgb() = Drawing.Color.Blue.ToArgb()), formula)
+            Next
         Finally
             host.Close()
         End Try

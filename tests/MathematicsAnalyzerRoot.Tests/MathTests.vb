@@ -57,6 +57,7 @@ Public Class ComplexTests
         Assert.True(Double.IsNaN(Calcima.Ln(New ComplexNumber(-1, 0), False).Real))
         Assert.True(Double.IsNaN(Calcima.Asin(New ComplexNumber(2, 0), False).Real))
         Assert.True(Double.IsNaN(Calcima.Sin(New ComplexNumber(0, 1), False).Real))
+        Assert.True(Double.IsNaN(Calcima.Tan(New ComplexNumber(1, 1), False).Real))
         Dim lnMinusOne = Calcima.Ln(New ComplexNumber(-1, 0), True)
         Assert.Equal(0.0, lnMinusOne.Real, 12) : Assert.Equal(Math.PI, lnMinusOne.Imaginary, 12)
         Assert.Equal(Math.Sinh(1), Calcima.Sin(New ComplexNumber(0, 1), True).Imaginary, 12)

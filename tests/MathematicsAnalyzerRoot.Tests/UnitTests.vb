@@ -47,6 +47,7 @@ Public Class UnitConvertRules
         Assert.Equal(0.000001, u.Convert(Unit.UnitVolume.CubeMeter, Unit.Prefix.Centi, Unit.UnitVolume.CubeMeter, Unit.Prefix.One, 1), 15)
         Assert.Equal(0.005, u.Convert(Unit.UnitVolume.Litre, Unit.Prefix.Milli, Unit.UnitVolume.Litre, Unit.Prefix.One, 5), 12)
         Assert.Equal(3.305785, u.Convert(Unit.UnitArea.Tsubo, Unit.UnitArea.SqureMeter, 1), 6)
+        Assert.Equal(159.0, u.Convert(Unit.UnitVolume.Barrel, Unit.UnitVolume.Litre, 1), 9)
     End Sub
 
     <Fact>

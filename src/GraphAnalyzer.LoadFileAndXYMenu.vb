@@ -85,7 +85,7 @@ Partial Public Class GraphAnalyzer
 #End Region
 
 #Region "初期化関係"
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub GraphAnalyzer_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Text = "Graph Analyzer 11"
         'FofXの初期化

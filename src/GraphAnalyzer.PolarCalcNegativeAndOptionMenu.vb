@@ -296,7 +296,7 @@ Partial Public Class GraphAnalyzer
 #End Region
 
 #Region " 陰関数のグラフを描く "
-    Private Sub MnuNegativeFormula_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuNegativeAddFormula.Click
+    Private Sub MnuNegativeAddFormula_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuNegativeAddFormula.Click
         Dim roop As Boolean
         Dim myf As New FofX()
         Dim str As String = ""

@@ -4,7 +4,7 @@ Option Strict On
 Partial Public Class GraphAnalyzer
     Inherits System.Windows.Forms.Form
 
-#Region "拡大・縮小・各軸でのスケールの倍率を変更するサブルーチン群   Sub SubRoutineMnuOptionBroaderNarrowerXY_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)"
+#Region "拡大・縮小・各軸でのスケールの倍率を変更するサブルーチン群"
     ''' <summary>
     ''' Broader narrows the visible range, so the graph looks magnified. Each side moves inward by
     ''' width / UpperLower. With -10..10 and a step of 20, the range becomes -9..9; with a step of
@@ -149,7 +149,7 @@ Partial Public Class GraphAnalyzer
     End Sub
 #End Region '不透明度をトグルに
 
-#Region "スケールモードを変更するサブルーチン群   Sub SubRoutineMnuOptionScale_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem10.Click"
+#Region "スケールモードを変更するサブルーチン群"
     ''' <summary>
     ''' The domain is reset to the default for the new mode. Otherwise bounds from a linear axis,
     ''' such as zero or negatives, would be passed to Log10.
@@ -321,8 +321,8 @@ Partial Public Class GraphAnalyzer
     End Sub
 
     ''' <summary>
-    ''' The redraw for a depends on myReDraw, which starts False and becomes True only at the end of
-    ''' a Timer2 tick. TextBox4 always redraws.
+    ''' The redraw for a depends on myReDraw, which is False only while a Timer2 tick steps a, so a
+    ''' tick redraws once, when it steps b. TextBox4 always redraws.
     ''' </summary>
     Private Sub TextBox2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox2.TextChanged
         If myReDraw Then ReDraw()

@@ -211,9 +211,7 @@ Partial Public Class GraphAnalyzer
             f.SetProperty("関数式 y=f(x) のf(x)を入力してください。", "関数式の入力", res)
             Try
                 If f.ShowDialog = Windows.Forms.DialogResult.OK Then
-                    Dim z As String
-                    z = f.Result
-                    res = z
+                    res = f.Result
                     '式の代入
                     FormulaXY(f.Result)
                     norm = True
@@ -415,9 +413,9 @@ Partial Public Class GraphAnalyzer
     ''----------------------------------------------------------
     Private Sub MnuXYCalcY_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuXYCalcY.Click
         Dim norm As Boolean
-        Dim y As Double
+        Dim x As Double
         ' With FunctionMode None and an empty variable list, f only turns the typed text into a
-        ' number. y then holds that x value, which is also stored in res(0).
+        ' number. x then holds that value, which is also stored in res(0).
         Dim f As FofX = myFormulaXY.CloneNew
 
         f.SetProperty(True, True, myFofXProperty.TrigonometricalType, "x", "", FofX.EnumFunctionMode.None)
@@ -428,13 +426,13 @@ Partial Public Class GraphAnalyzer
             finput.SetProperty("x の値を入力してください。", "yの値の計算")
             Try
                 If finput.ShowDialog = Windows.Forms.DialogResult.OK Then
-                    y = f.F(finput.Result)
+                    x = f.F(finput.Result)
                     Dim res(0) As Double
-                    res(0) = y
+                    res(0) = x
                     ColoringXY(res, True, False, myFormulaXY)
                     TextBox1.Text &= vbNewLine & "yの値の計算" & vbNewLine
-                    TextBox1.Text &= "x=" & y & vbNewLine
-                    TextBox1.Text &= "  y=" & myFormulaXY.CalcF(y)
+                    TextBox1.Text &= "x=" & x & vbNewLine
+                    TextBox1.Text &= "  y=" & myFormulaXY.CalcF(x)
                     norm = True
                 Else
                     norm = True

@@ -9,15 +9,15 @@ Partial Public Class GraphAnalyzer
     ' y軸方向の極小
     Private Sub MnuParaYMin_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuParaYMin.Click
         Dim RootArr() As Double
-        Dim Solver As New Solver
+        Dim mySolver As New Solver
         Dim N As Integer
 
-        Solver.PropertyAll = mySolverProperty
+        mySolver.PropertyAll = mySolverProperty
 
         TextBox1.Text &= vbCrLf & "y軸方向の極小" & vbCrLf
         ' Minima of y(t) over the t range of the drawing domain. Each t is listed with the point
         ' (x(t), y(t)), numbered from 1.
-        RootArr = Solver.Mins(myFormulaParaY, _
+        RootArr = mySolver.Mins(myFormulaParaY, _
                         DrawGraph1.Domain.TMin, _
                         DrawGraph1.Domain.TMax, Solver.EnumDirection.Up)
         ' A single NaN element is the solver's "nothing found" result. Any other array holds one t
@@ -39,15 +39,15 @@ Partial Public Class GraphAnalyzer
     ' y軸方向の極大極小
     Private Sub MnuParaYMaxMin_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuParaYMaxMin.Click
         Dim RootArr() As Double
-        Dim Solver As New Solver
+        Dim mySolver As New Solver
         Dim N As Integer
 
-        Solver.PropertyAll = mySolverProperty
+        mySolver.PropertyAll = mySolverProperty
 
         TextBox1.Text &= vbCrLf & "y軸方向の極大極小" & vbCrLf
         ' Minima and maxima of y(t) are both returned in one array. They are not labelled as to
         ' which is which.
-        RootArr = Solver.MaxMins(myFormulaParaY, _
+        RootArr = mySolver.MaxMins(myFormulaParaY, _
                         DrawGraph1.Domain.TMin, _
                         DrawGraph1.Domain.TMax, Solver.EnumDirection.Up)
         If (RootArr.Length = 1) And (Double.IsNaN(RootArr(0))) = True Then
@@ -68,11 +68,11 @@ Partial Public Class GraphAnalyzer
     Private Sub MnuParaCalcX_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuParaCalcX.Click
         Dim MyEnd As Boolean = False
 
-        Dim xx As FofX
-        xx = myFormulaParaX.CloneNew
+        Dim myFofX As FofX
+        myFofX = myFormulaParaX.CloneNew
         ' A parser with variable "x" evaluates the typed text, so an expression can be entered,
         ' not only a number.
-        xx.SetProperty(True, True, myFofXProperty.TrigonometricalType, "x", "", FofX.EnumFunctionMode.None)
+        myFofX.SetProperty(True, True, myFofXProperty.TrigonometricalType, "x", "", FofX.EnumFunctionMode.None)
 
         ' A BaseFofXException shows its message and reopens the dialog. OK after a success, or
         ' Cancel, ends the loop.
@@ -83,20 +83,20 @@ Partial Public Class GraphAnalyzer
                 If FormInputBox1.ShowDialog = System.Windows.Forms.DialogResult.OK Then
                     ' The typed value is a y value. The code below finds the t where y(t) equals
                     ' it and reports x(t).
-                    Dim x0 As Double = xx.F(FormInputBox1.Result)
+                    Dim y0 As Double = myFofX.F(FormInputBox1.Result)
                     DrawGraph1.DrawSingleLine( _
-                   DrawGraph1.Domain.XMin, x0, DrawGraph1.Domain.XMax, x0, Color.Green) '緑色で描く
+                   DrawGraph1.Domain.XMin, y0, DrawGraph1.Domain.XMax, y0, Color.Green) '緑色で描く
                     Dim Solver1 As New Solver
                     Solver1.PropertyAll = mySolverProperty
-                    Dim fx As FofX = myFormulaParaY.Clone
+                    Dim fy As FofX = myFormulaParaY.Clone
                     ' Roots of y(t) - y0 are the t values where y(t) = y0. The parentheses keep a
                     ' negative value correct, e.g. y0 = -2 gives "...-(-2)".
-                    fx.MakeF(myFormulaParaY.OldFormula & "-(" & x0 & ")")
+                    fy.MakeF(myFormulaParaY.OldFormula & "-(" & y0 & ")")
                     Dim RootArr() As Double
 
                     TextBox1.Text &= vbCrLf & "xの値の計算" & vbCrLf
-                    TextBox1.Text &= "y=" & x0 & vbCrLf
-                    RootArr = Solver1.Roots(fx, _
+                    TextBox1.Text &= "y=" & y0 & vbCrLf
+                    RootArr = Solver1.Roots(fy, _
                                                 DrawGraph1.Domain.TMin, _
                                                 DrawGraph1.Domain.TMax, Solver.EnumDirection.Up)
                     Dim N As Integer
@@ -124,9 +124,9 @@ Partial Public Class GraphAnalyzer
     Private Sub MnuParaCalcY_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuParaCalcY.Click
         Dim MyEnd As Boolean = False
 
-        Dim xx As FofX
-        xx = myFormulaParaX.CloneNew
-        xx.SetProperty(True, True, myFofXProperty.TrigonometricalType, "x", "", FofX.EnumFunctionMode.None)
+        Dim myFofX As FofX
+        myFofX = myFormulaParaX.CloneNew
+        myFofX.SetProperty(True, True, myFofXProperty.TrigonometricalType, "x", "", FofX.EnumFunctionMode.None)
 
         Do Until MyEnd = True
             Dim FormInputBox1 As New FormInputBox
@@ -135,7 +135,7 @@ Partial Public Class GraphAnalyzer
                 If FormInputBox1.ShowDialog = System.Windows.Forms.DialogResult.OK Then
                     ' The typed value is an x value. The code below finds the t where x(t) equals
                     ' it and reports y(t).
-                    Dim x0 As Double = xx.F(FormInputBox1.Result)
+                    Dim x0 As Double = myFofX.F(FormInputBox1.Result)
                     DrawGraph1.DrawSingleLine( _
                     x0, DrawGraph1.Domain.YMin, x0, DrawGraph1.Domain.YMax, Color.Green) '緑色で描く
                     Dim Solver1 As New Solver
@@ -177,9 +177,9 @@ Partial Public Class GraphAnalyzer
 
         Dim RootArr() As Double
 
-        Dim xx As FofX
-        xx = myFormulaParaX.CloneNew
-        xx.SetProperty(True, True, myFofXProperty.TrigonometricalType, "x", "", FofX.EnumFunctionMode.None)
+        Dim myFofX As FofX
+        myFofX = myFormulaParaX.CloneNew
+        myFofX.SetProperty(True, True, myFofXProperty.TrigonometricalType, "x", "", FofX.EnumFunctionMode.None)
 
 
         Do Until MyEnd = True
@@ -189,9 +189,9 @@ Partial Public Class GraphAnalyzer
                 If FormInputBox1.ShowDialog = System.Windows.Forms.DialogResult.OK Then
                     ' The typed value is t itself, so no solving is done. It is wrapped in a
                     ' one-element array only because ColoringPara takes an array.
-                    Dim x0 As Double = xx.F(FormInputBox1.Result)
+                    Dim t0 As Double = myFofX.F(FormInputBox1.Result)
                     ReDim RootArr(0)
-                    RootArr(0) = x0
+                    RootArr(0) = t0
                     ColoringPara(RootArr, False)    '点に色を塗る
                     TextBox1.Text &= vbCrLf & "tの値による点の計算" & vbCrLf
                     TextBox1.Text &= "t=" & CStr(RootArr(0)) & vbCrLf
@@ -211,29 +211,29 @@ Partial Public Class GraphAnalyzer
     ' 関数式のクリック：r=f(t) のf(t)を入力して描く
     Private Sub MnuPolarFormula_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuPolarFormula.Click
         Dim MyEnd As Boolean
-        Dim str_t1, str_t2 As String
+        Dim strFormula, strOldFormula As String
 
-        ' str_t2 keeps the formula from before the dialog, so Cancel can put it back. str_t1 keeps
-        ' the last text typed.
-        str_t2 = myFormulaPolar.OldFormula
-        str_t1 = str_t2
+        ' strOldFormula keeps the formula from before the dialog, so Cancel can put it back.
+        ' strFormula keeps the last text typed.
+        strOldFormula = myFormulaPolar.OldFormula
+        strFormula = strOldFormula
 
         MyEnd = False
         Do Until MyEnd = True
             Dim FormInputBox1 As New FormInputBox
-            FormInputBox1.SetProperty("関数式 r=f(t) のf(t)を入力してください。", "関数式の入力", str_t1)
+            FormInputBox1.SetProperty("関数式 r=f(t) のf(t)を入力してください。", "関数式の入力", strFormula)
             Try
                 If FormInputBox1.ShowDialog = System.Windows.Forms.DialogResult.OK Then
                     ' Stored before FormulaPolar runs, so if parsing throws, the reopened dialog
                     ' shows the rejected text for editing.
-                    str_t1 = FormInputBox1.Result
+                    strFormula = FormInputBox1.Result
                     FormulaPolar(FormInputBox1.Result)
                     MyEnd = True
                 Else
                     ' Cancel redraws the earlier formula. An error from it is swallowed, so Cancel
                     ' always leaves the loop.
                     Try
-                        FormulaPolar(str_t2)
+                        FormulaPolar(strOldFormula)
                     Catch
                     End Try
                     MyEnd = True
@@ -279,15 +279,15 @@ Partial Public Class GraphAnalyzer
         ' One formula object serves every retry of the loop. The added curve has its own settings,
         ' with variable "t".
         Dim EditFormula As New FofX
-        Dim str_t As String = ""
+        Dim strFormula As String = ""
         EditFormula.SetProperty(True, True, myFofXProperty.TrigonometricalType, "t", "t", FofX.EnumFunctionMode.One)
         MyEnd = False
         Do Until MyEnd = True
             Dim FormInputBox1 As New FormInputBox
-            FormInputBox1.SetProperty("関数式 r=f(t) のf(t)を入力してください。", "関数式の入力", str_t)
+            FormInputBox1.SetProperty("関数式 r=f(t) のf(t)を入力してください。", "関数式の入力", strFormula)
             Try
                 If FormInputBox1.ShowDialog = System.Windows.Forms.DialogResult.OK Then
-                    str_t = FormInputBox1.Result
+                    strFormula = FormInputBox1.Result
                     EditFormula.MakeF(FormInputBox1.Result)
                     ' Set only after MakeF has succeeded, so an error in the typed formula still
                     ' reaches the Catch below and reopens the dialog.
@@ -310,10 +310,10 @@ Partial Public Class GraphAnalyzer
     Private Sub MnuPolarRootX_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuPolarRootX.Click
         Dim RootArr() As Double
         Dim fx, fy As FofX
-        Dim Solver As New Solver
+        Dim mySolver As New Solver
         Dim N As Integer
 
-        Solver.PropertyAll = mySolverProperty
+        mySolver.PropertyAll = mySolverProperty
 
         TextBox1.Text &= vbCrLf & "x軸との交点" & vbCrLf
         fx = myFormulaPolar.Clone()
@@ -324,7 +324,7 @@ Partial Public Class GraphAnalyzer
         fy.MakeF("(" & myFormulaPolar.OldFormula & ")*sin(t)")
         ' The curve meets the x-axis where y = r*sin(t) = 0, so roots of fy are sought. The origin
         ' (r = 0) is among them.
-        RootArr = Solver.Roots(fy, _
+        RootArr = mySolver.Roots(fy, _
                         DrawGraph1.Domain.TMin, _
                         DrawGraph1.Domain.TMax, Solver.EnumDirection.Up)
         If (RootArr.Length = 1) And (Double.IsNaN(RootArr(0))) = True Then
@@ -342,10 +342,10 @@ Partial Public Class GraphAnalyzer
     Private Sub MnuPolarRootY_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuPolarRootY.Click
         Dim RootArr() As Double
         Dim fx, fy As FofX
-        Dim Solver As New Solver
+        Dim mySolver As New Solver
         Dim N As Integer
 
-        Solver.PropertyAll = mySolverProperty
+        mySolver.PropertyAll = mySolverProperty
 
         TextBox1.Text &= vbCrLf & "y軸との交点" & vbCrLf
         fx = myFormulaPolar.Clone()
@@ -353,7 +353,7 @@ Partial Public Class GraphAnalyzer
         fy = myFormulaPolar.Clone()
         fy.MakeF("(" & myFormulaPolar.OldFormula & ")*sin(t)")
         ' The curve meets the y-axis where x = r*cos(t) = 0. The origin (r = 0) is among them.
-        RootArr = Solver.Roots(fx, _
+        RootArr = mySolver.Roots(fx, _
                         DrawGraph1.Domain.TMin, _
                         DrawGraph1.Domain.TMax, Solver.EnumDirection.Up)
         If (RootArr.Length = 1) And (Double.IsNaN(RootArr(0))) = True Then
@@ -370,15 +370,15 @@ Partial Public Class GraphAnalyzer
     ' 原点の表示
     Private Sub MnuPolarOrigin_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuPolarOrigin.Click
         Dim RootArr() As Double
-        Dim Solver As New Solver
+        Dim mySolver As New Solver
         Dim N As Integer
 
-        Solver.PropertyAll = mySolverProperty
+        mySolver.PropertyAll = mySolverProperty
 
         TextBox1.Text &= vbCrLf & "原点" & vbCrLf
         ' At the origin r = 0, so the roots of r itself are sought. Every such t maps to (0,0), so
         ' the t values are listed and a single marker is drawn.
-        RootArr = Solver.Roots(myFormulaPolar, _
+        RootArr = mySolver.Roots(myFormulaPolar, _
                         DrawGraph1.Domain.TMin, _
                         DrawGraph1.Domain.TMax, Solver.EnumDirection.Up)
         If (RootArr.Length = 1) And (Double.IsNaN(RootArr(0))) = True Then
@@ -401,10 +401,10 @@ Partial Public Class GraphAnalyzer
     Private Sub MnuPolarXMax_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuPolarXMax.Click
         Dim RootArr() As Double
         Dim fx, fy As FofX
-        Dim Solver As New Solver
+        Dim mySolver As New Solver
         Dim N As Integer
 
-        Solver.PropertyAll = mySolverProperty
+        mySolver.PropertyAll = mySolverProperty
 
         TextBox1.Text &= vbCrLf & "x軸方向の極大" & vbCrLf
         fx = myFormulaPolar.Clone()
@@ -412,7 +412,7 @@ Partial Public Class GraphAnalyzer
         fy = myFormulaPolar.Clone()
         fy.MakeF("(" & myFormulaPolar.OldFormula & ")*sin(t)")
         ' Maxima of x = r*cos(t). Each one is reported with r, x and y at that t.
-        RootArr = Solver.Maxs(fx, _
+        RootArr = mySolver.Maxs(fx, _
                         DrawGraph1.Domain.TMin, _
                         DrawGraph1.Domain.TMax, Solver.EnumDirection.Up)
         If (RootArr.Length = 1) And (Double.IsNaN(RootArr(0))) = True Then
@@ -432,10 +432,10 @@ Partial Public Class GraphAnalyzer
     Private Sub MnuPolarXMin_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuPolarXMin.Click
         Dim RootArr() As Double
         Dim fx, fy As FofX
-        Dim Solver As New Solver
+        Dim mySolver As New Solver
         Dim N As Integer
 
-        Solver.PropertyAll = mySolverProperty
+        mySolver.PropertyAll = mySolverProperty
 
         TextBox1.Text &= vbCrLf & "x軸方向の極小" & vbCrLf
         fx = myFormulaPolar.Clone()
@@ -443,7 +443,7 @@ Partial Public Class GraphAnalyzer
         fy = myFormulaPolar.Clone()
         fy.MakeF("(" & myFormulaPolar.OldFormula & ")*sin(t)")
         ' Minima of x = r*cos(t).
-        RootArr = Solver.Mins(fx, _
+        RootArr = mySolver.Mins(fx, _
                         DrawGraph1.Domain.TMin, _
                         DrawGraph1.Domain.TMax, Solver.EnumDirection.Up)
         If (RootArr.Length = 1) And (Double.IsNaN(RootArr(0))) = True Then
@@ -463,10 +463,10 @@ Partial Public Class GraphAnalyzer
     Private Sub MnuPolarXMaxMin_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuPolarXMaxMin.Click
         Dim RootArr() As Double
         Dim fx, fy As FofX
-        Dim Solver As New Solver
+        Dim mySolver As New Solver
         Dim N As Integer
 
-        Solver.PropertyAll = mySolverProperty
+        mySolver.PropertyAll = mySolverProperty
 
         TextBox1.Text &= vbCrLf & "x軸方向の極大極小" & vbCrLf
         fx = myFormulaPolar.Clone()
@@ -474,7 +474,7 @@ Partial Public Class GraphAnalyzer
         fy = myFormulaPolar.Clone()
         fy.MakeF("(" & myFormulaPolar.OldFormula & ")*sin(t)")
         ' Minima and maxima of x = r*cos(t) in one array, not labelled as to which is which.
-        RootArr = Solver.MaxMins(fx, _
+        RootArr = mySolver.MaxMins(fx, _
                         DrawGraph1.Domain.TMin, _
                         DrawGraph1.Domain.TMax, Solver.EnumDirection.Up)
         If (RootArr.Length = 1) And (Double.IsNaN(RootArr(0))) = True Then
@@ -494,10 +494,10 @@ Partial Public Class GraphAnalyzer
     Private Sub MnuPolarYMax_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuPolarYMax.Click
         Dim RootArr() As Double
         Dim fx, fy As FofX
-        Dim Solver As New Solver
+        Dim mySolver As New Solver
         Dim N As Integer
 
-        Solver.PropertyAll = mySolverProperty
+        mySolver.PropertyAll = mySolverProperty
 
         TextBox1.Text &= vbCrLf & "y軸方向の極大" & vbCrLf
         fx = myFormulaPolar.Clone()
@@ -505,7 +505,7 @@ Partial Public Class GraphAnalyzer
         fy = myFormulaPolar.Clone()
         fy.MakeF("(" & myFormulaPolar.OldFormula & ")*sin(t)")
         ' Maxima of y = r*sin(t).
-        RootArr = Solver.Maxs(fy, _
+        RootArr = mySolver.Maxs(fy, _
                         DrawGraph1.Domain.TMin, _
                         DrawGraph1.Domain.TMax, Solver.EnumDirection.Up)
         If (RootArr.Length = 1) And (Double.IsNaN(RootArr(0))) = True Then
@@ -525,10 +525,10 @@ Partial Public Class GraphAnalyzer
     Private Sub MnuPolarYMin_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuPolarYMin.Click
         Dim RootArr() As Double
         Dim fx, fy As FofX
-        Dim Solver As New Solver
+        Dim mySolver As New Solver
         Dim N As Integer
 
-        Solver.PropertyAll = mySolverProperty
+        mySolver.PropertyAll = mySolverProperty
 
         TextBox1.Text &= vbCrLf & "y軸方向の極小" & vbCrLf
         fx = myFormulaPolar.Clone()
@@ -536,7 +536,7 @@ Partial Public Class GraphAnalyzer
         fy = myFormulaPolar.Clone()
         fy.MakeF("(" & myFormulaPolar.OldFormula & ")*sin(t)")
         ' Minima of y = r*sin(t).
-        RootArr = Solver.Mins(fy, _
+        RootArr = mySolver.Mins(fy, _
                         DrawGraph1.Domain.TMin, _
                         DrawGraph1.Domain.TMax, Solver.EnumDirection.Up)
         If (RootArr.Length = 1) And (Double.IsNaN(RootArr(0))) = True Then

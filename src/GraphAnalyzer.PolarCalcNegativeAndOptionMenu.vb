@@ -53,11 +53,11 @@ Partial Public Class GraphAnalyzer
     End Sub
 
     Private Sub MnuPolarCalcX_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuPolarCalcX.Click
-        Dim roop As Boolean = False
+        Dim blnExit As Boolean = False
         ' The typed value is evaluated as an expression through this separate object, set up with
         ' variable "x" and no function mode, rather than through the polar formula.
         Dim myFofX As FofX = Me.myFormulaPolar.CloneNew()
-        Dim Buff As Double
+        Dim y0 As Double
         Dim i As Integer
 
         myFofX.SetProperty(True, True, myFofXProperty.TrigonometricalType, "x", "", FofX.EnumFunctionMode.None)
@@ -65,20 +65,20 @@ Partial Public Class GraphAnalyzer
         ' The dialog repeats only when a BaseFofXException is caught. OK and Cancel both end the
         ' loop, and Cancel ends it without drawing or output.
         Do
-            Dim myInputRD As New FormInputBox()
+            Dim myInputBox As New FormInputBox()
             Dim dRoots() As Double
             Dim myFX As FofX
             Dim myFY As FofX
             Dim myF As FofX
             Dim mysolver As Solver
 
-            myInputRD.SetProperty("y の値を入力してください。", "xの値の計算")
+            myInputBox.SetProperty("y の値を入力してください。", "xの値の計算")
             Try
-                If myInputRD.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
-                    Buff = myFofX.F(myInputRD.Result)
+                If myInputBox.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
+                    y0 = myFofX.F(myInputBox.Result)
                     ' The guide line is drawn before solving, so it stays on the graph even when
                     ' no intersection is found.
-                    Me.DrawGraph1.DrawSingleLine(Me.DrawGraph1.Domain.XMin, Buff, Me.DrawGraph1.Domain.XMax, Buff, Color.Green)
+                    Me.DrawGraph1.DrawSingleLine(Me.DrawGraph1.Domain.XMin, y0, Me.DrawGraph1.Domain.XMax, y0, Color.Green)
 
                     mysolver = New Solver()
                     mysolver.PropertyAll = mySolverProperty
@@ -86,9 +86,8 @@ Partial Public Class GraphAnalyzer
                     myF = myFormulaPolar.Clone()
                     ' The y value is wrapped in its own parentheses so a negative input stays
                     ' valid: for y = -2 the text becomes "(r)*sin(t)-(-2)" rather than ending in
-                    ' "--2". The roots in t are where the curve meets the horizontal line y =
-                    ' Buff.
-                    myF.MakeF("(" & myFormulaPolar.OldFormula & ")*sin(t)-(" & Buff & ")")
+                    ' "--2". The roots in t are where the curve meets the horizontal line y = y0.
+                    myF.MakeF("(" & myFormulaPolar.OldFormula & ")*sin(t)-(" & y0 & ")")
 
                     myFX = myFormulaPolar.Clone()
                     myFX.MakeF("(" & myFormulaPolar.OldFormula & ")*cos(t)")
@@ -96,7 +95,7 @@ Partial Public Class GraphAnalyzer
                     myFY.MakeF("(" & myFormulaPolar.OldFormula & ")*sin(t)")
 
                     TextBox1.Text &= vbCrLf & "xの値の計算" & vbCrLf
-                    TextBox1.Text &= "y=" & Buff & vbCrLf
+                    TextBox1.Text &= "y=" & y0 & vbCrLf
 
                     ' Roots are searched over the domain's t range, TMin to TMax, not over the
                     ' visible x or y range.
@@ -113,45 +112,45 @@ Partial Public Class GraphAnalyzer
                         Next
                         ColoringPolar(dRoots, True, myFX, myFY)
                     End If
-                    roop = True
+                    blnExit = True
                 Else
-                    roop = True
+                    blnExit = True
                 End If
             Catch ex As BaseFofXException
                 MessageBox.Show(ex.Message)
             End Try
-        Loop Until roop
+        Loop Until blnExit
     End Sub
 
     Private Sub MnuPolarCalcY_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuPolarCalcY.Click
-        Dim roop As Boolean = False
+        Dim blnExit As Boolean = False
         Dim myFofX As FofX = Me.myFormulaPolar.CloneNew()
-        Dim Buff As Double
+        Dim x0 As Double
         Dim i As Integer
 
         myFofX.SetProperty(True, True, myFofXProperty.TrigonometricalType, "x", "", FofX.EnumFunctionMode.None)
 
         Do
-            Dim myInputRD As New FormInputBox()
+            Dim myInputBox As New FormInputBox()
             Dim dRoots() As Double
             Dim myFX As FofX
             Dim myFY As FofX
             Dim myF As FofX
             Dim mysolver As Solver
 
-            myInputRD.SetProperty("x の値を入力してください。", "yの値の計算")
+            myInputBox.SetProperty("x の値を入力してください。", "yの値の計算")
             Try
-                If myInputRD.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
-                    Buff = myFofX.F(myInputRD.Result)
-                    Me.DrawGraph1.DrawSingleLine(Buff, Me.DrawGraph1.Domain.YMin, Buff, Me.DrawGraph1.Domain.YMax, Color.Green)
+                If myInputBox.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
+                    x0 = myFofX.F(myInputBox.Result)
+                    Me.DrawGraph1.DrawSingleLine(x0, Me.DrawGraph1.Domain.YMin, x0, Me.DrawGraph1.Domain.YMax, Color.Green)
 
                     mysolver = New Solver()
                     mysolver.PropertyAll = mySolverProperty
 
                     myF = myFormulaPolar.Clone()
                     ' This uses the same construction as the x calculation, but with cos: the
-                    ' roots are where the curve crosses the vertical line x = Buff.
-                    myF.MakeF("(" & myFormulaPolar.OldFormula & ")*cos(t)-(" & Buff & ")")
+                    ' roots are where the curve crosses the vertical line x = x0.
+                    myF.MakeF("(" & myFormulaPolar.OldFormula & ")*cos(t)-(" & x0 & ")")
 
                     myFX = myFormulaPolar.Clone()
                     myFX.MakeF("(" & myFormulaPolar.OldFormula & ")*cos(t)")
@@ -159,7 +158,7 @@ Partial Public Class GraphAnalyzer
                     myFY.MakeF("(" & myFormulaPolar.OldFormula & ")*sin(t)")
 
                     TextBox1.Text &= vbCrLf & "yの値の計算" & vbCrLf
-                    TextBox1.Text &= "x=" & Buff & vbCrLf
+                    TextBox1.Text &= "x=" & x0 & vbCrLf
 
                     dRoots = mysolver.Roots(myF, Me.DrawGraph1.Domain.TMin, Me.DrawGraph1.Domain.TMax, Solver.EnumDirection.Up)
 
@@ -173,46 +172,45 @@ Partial Public Class GraphAnalyzer
                         Next
                         ColoringPolar(dRoots, True, myFX, myFY)
                     End If
-                    roop = True
+                    blnExit = True
                 Else
-                    roop = True
+                    blnExit = True
                 End If
             Catch ex As BaseFofXException
                 MessageBox.Show(ex.Message)
             End Try
-        Loop Until roop
+        Loop Until blnExit
     End Sub
 
     Private Sub MnuPolarCalcT_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuPolarCalcT.Click
-        Dim roop As Boolean = False
+        Dim blnExit As Boolean = False
         Dim myFofX As FofX = Me.myFormulaPolar.CloneNew()
-        Dim Buff As Double
+        Dim r0 As Double
         Dim i As Integer
 
         myFofX.SetProperty(True, True, myFofXProperty.TrigonometricalType, "x", "", FofX.EnumFunctionMode.None)
 
         Do
-            Dim myInputRD As New FormInputBox()
+            Dim myInputBox As New FormInputBox()
             Dim dRoots() As Double
             Dim myFX As FofX
             Dim myFY As FofX
             Dim myF As FofX
             Dim mysolver As Solver
 
-            myInputRD.SetProperty("r の値を入力してください。", "tの値の計算")
+            myInputBox.SetProperty("r の値を入力してください。", "tの値の計算")
             Try
-                If myInputRD.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
-                    Buff = myFofX.F(myInputRD.Result)
-                    ' The circle of radius Buff around the origin marks every point at distance
-                    ' Buff.
-                    Me.DrawGraph1.DrawCircle(0, 0, Buff, Color.Green)
+                If myInputBox.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
+                    r0 = myFofX.F(myInputBox.Result)
+                    ' The circle of radius r0 around the origin marks every point at distance r0.
+                    Me.DrawGraph1.DrawCircle(0, 0, r0, Color.Green)
 
                     mysolver = New Solver()
                     mysolver.PropertyAll = mySolverProperty
 
                     myF = myFormulaPolar.Clone()
                     ' Roots of r(t) - r0 give the t values where the radius equals the entered r.
-                    myF.MakeF("(" & myFormulaPolar.OldFormula & ")-(" & Buff & ")")
+                    myF.MakeF("(" & myFormulaPolar.OldFormula & ")-(" & r0 & ")")
 
                     myFX = myFormulaPolar.Clone()
                     myFX.MakeF("(" & myFormulaPolar.OldFormula & ")*cos(t)")
@@ -220,7 +218,7 @@ Partial Public Class GraphAnalyzer
                     myFY.MakeF("(" & myFormulaPolar.OldFormula & ")*sin(t)")
 
                     TextBox1.Text &= vbCrLf & "tの値の計算" & vbCrLf
-                    TextBox1.Text &= "r=" & Buff & vbCrLf
+                    TextBox1.Text &= "r=" & r0 & vbCrLf
 
                     dRoots = mysolver.Roots(myF, Me.DrawGraph1.Domain.TMin, Me.DrawGraph1.Domain.TMax, Solver.EnumDirection.Up)
 
@@ -235,38 +233,38 @@ Partial Public Class GraphAnalyzer
                         Next
                         ColoringPolar(dRoots, True, myFX, myFY)
                     End If
-                    roop = True
+                    blnExit = True
                 Else
-                    roop = True
+                    blnExit = True
                 End If
             Catch ex As BaseFofXException
                 MessageBox.Show(ex.Message)
             End Try
-        Loop Until roop
+        Loop Until blnExit
     End Sub
 
     Private Sub MnuPolarCalcR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuPolarCalcR.Click
-        Dim roop As Boolean = False
+        Dim blnExit As Boolean = False
         Dim myFofX As FofX = Me.myFormulaPolar.CloneNew()
-        Dim Buff As Double
+        Dim t0 As Double
 
         myFofX.SetProperty(True, True, myFofXProperty.TrigonometricalType, "x", "", FofX.EnumFunctionMode.None)
 
         Do
-            Dim myInputRD As New FormInputBox()
+            Dim myInputBox As New FormInputBox()
             Dim dRoots() As Double
             Dim myFX As FofX
             Dim myFY As FofX
 
-            myInputRD.SetProperty("t の値を入力してください。", "rの値の計算")
+            myInputBox.SetProperty("t の値を入力してください。", "rの値の計算")
             Try
-                If myInputRD.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
-                    Buff = myFofX.F(myInputRD.Result)
+                If myInputBox.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
+                    t0 = myFofX.F(myInputBox.Result)
                     ' The single t value is wrapped in a one-element array so ColoringPolar can be
                     ' used as in the solving handlers. Here it is passed False where those pass
                     ' True.
                     ReDim dRoots(0)
-                    dRoots(0) = Buff
+                    dRoots(0) = t0
 
                     myFX = myFormulaPolar.Clone()
                     myFX.MakeF("(" & myFormulaPolar.OldFormula & ")*cos(t)")
@@ -284,48 +282,48 @@ Partial Public Class GraphAnalyzer
                     TextBox1.Text &= "  x=" & myFX.CalcF(dRoots(0)) & vbCrLf
                     TextBox1.Text &= "  y=" & myFY.CalcF(dRoots(0)) & vbCrLf
 
-                    roop = True
+                    blnExit = True
                 Else
-                    roop = True
+                    blnExit = True
                 End If
             Catch ex As BaseFofXException
                 MessageBox.Show(ex.Message)
             End Try
-        Loop Until roop
+        Loop Until blnExit
     End Sub
 #End Region
 
 #Region " 陰関数のグラフを描く "
     Private Sub MnuNegativeAddFormula_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuNegativeAddFormula.Click
-        Dim roop As Boolean
+        Dim blnExit As Boolean
         Dim myf As New FofX()
         Dim str As String = ""
 
         ' Unlike the input evaluators, this object is given "xy" and Defined mode, matching the
         ' f(x, y) entered below.
         myf.SetProperty(True, True, myFofXProperty.TrigonometricalType, "x", "xy", FofX.EnumFunctionMode.Defined)
-        roop = False
+        blnExit = False
         Do
-            Dim myInputRD As New FormInputBox()
-            myInputRD.SetProperty("関数式 f(x, y)=0 のf(x, y)を入力してください。", "関数式の入力", str)
+            Dim myInputBox As New FormInputBox()
+            myInputBox.SetProperty("関数式 f(x, y)=0 のf(x, y)を入力してください。", "関数式の入力", str)
             Try
-                If myInputRD.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
+                If myInputBox.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
                     ' The text is kept before MakeF runs, so if parsing throws, the repeated
                     ' dialog shows the rejected input for editing instead of an empty box.
-                    str = myInputRD.Result
-                    myf.MakeF(myInputRD.Result)
+                    str = myInputBox.Result
+                    myf.MakeF(myInputBox.Result)
                     ' Set only after MakeF has returned, so a parse error in MakeF is raised
                     ' before this flag changes.
                     myf.IsThrowException = False
                     Me.DrawGraph1.DrawNegativeAdd(myf, Me.myColorNegativeAdd)
-                    roop = True
+                    blnExit = True
                 Else
-                    roop = True
+                    blnExit = True
                 End If
             Catch ex As BaseFofXException
                 MessageBox.Show(ex.Message)
             End Try
-        Loop Until roop
+        Loop Until blnExit
 
     End Sub
 
@@ -414,7 +412,7 @@ Partial Public Class GraphAnalyzer
     End Sub
 
     Private Sub MnuOptionUp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuOptionUp.Click
-        Dim mypSD As DrawGraph.StructureDomain = DrawGraph1.Domain()
+        Dim TempDomain As DrawGraph.StructureDomain = DrawGraph1.Domain()
         Dim Scale As Double
 
         ' A wide move shifts by half the span (Scale 2), a normal one by a tenth (Scale 10).
@@ -430,23 +428,23 @@ Partial Public Class GraphAnalyzer
                 ' the assignment below, so setting YMax first does not alter the span used for
                 ' YMin. With y from -10 to 10 the span is 20: a normal step moves to -8..12 and a
                 ' wide step to 0..20.
-                mypSD.YMax = DrawGraph1.Domain().YMax + (DrawGraph1.Domain().YMax - DrawGraph1.Domain().YMin) / Scale
-                mypSD.YMin = DrawGraph1.Domain().YMin + (DrawGraph1.Domain().YMax - DrawGraph1.Domain().YMin) / Scale
+                TempDomain.YMax = DrawGraph1.Domain().YMax + (DrawGraph1.Domain().YMax - DrawGraph1.Domain().YMin) / Scale
+                TempDomain.YMin = DrawGraph1.Domain().YMin + (DrawGraph1.Domain().YMax - DrawGraph1.Domain().YMin) / Scale
             Case DrawGraph.EnumScaleMode.LogY, DrawGraph.EnumScaleMode.LogXY
                 ' On a logarithmic y axis the shift is done on log10 values, so the view moves by
                 ' a constant factor. 1..1000 has a log span of 3, so a normal step adds 0.3 and
                 ' gives about 1.995..1995. Both bounds must be positive, since Log10 of zero is
                 ' negative infinity and of a negative number NaN.
-                mypSD.YMax = 10 ^ (Log10(DrawGraph1.Domain().YMax) + (Log10(DrawGraph1.Domain().YMax) - Log10(DrawGraph1.Domain().YMin)) / Scale)
-                mypSD.YMin = 10 ^ (Log10(DrawGraph1.Domain().YMin) + (Log10(DrawGraph1.Domain().YMax) - Log10(DrawGraph1.Domain().YMin)) / Scale)
+                TempDomain.YMax = 10 ^ (Log10(DrawGraph1.Domain().YMax) + (Log10(DrawGraph1.Domain().YMax) - Log10(DrawGraph1.Domain().YMin)) / Scale)
+                TempDomain.YMin = 10 ^ (Log10(DrawGraph1.Domain().YMin) + (Log10(DrawGraph1.Domain().YMax) - Log10(DrawGraph1.Domain().YMin)) / Scale)
         End Select
 
-        DrawGraph1.Domain = mypSD
+        DrawGraph1.Domain = TempDomain
         ReDraw()
     End Sub
 
     Private Sub MnuOptionDown_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuOptionDown.Click
-        Dim mypSD As DrawGraph.StructureDomain = DrawGraph1.Domain()
+        Dim TempDomain As DrawGraph.StructureDomain = DrawGraph1.Domain()
         Dim Scale As Double
 
         If MnuOptionMoveWidely.Checked Then
@@ -457,19 +455,19 @@ Partial Public Class GraphAnalyzer
 
         Select Case DrawGraph1.ScaleMode
             Case DrawGraph.EnumScaleMode.XY, DrawGraph.EnumScaleMode.LogX
-                mypSD.YMax = DrawGraph1.Domain().YMax - (DrawGraph1.Domain().YMax - DrawGraph1.Domain().YMin) / Scale
-                mypSD.YMin = DrawGraph1.Domain().YMin - (DrawGraph1.Domain().YMax - DrawGraph1.Domain().YMin) / Scale
+                TempDomain.YMax = DrawGraph1.Domain().YMax - (DrawGraph1.Domain().YMax - DrawGraph1.Domain().YMin) / Scale
+                TempDomain.YMin = DrawGraph1.Domain().YMin - (DrawGraph1.Domain().YMax - DrawGraph1.Domain().YMin) / Scale
             Case DrawGraph.EnumScaleMode.LogY, DrawGraph.EnumScaleMode.LogXY
-                mypSD.YMax = 10 ^ (Log10(DrawGraph1.Domain().YMax) - (Log10(DrawGraph1.Domain().YMax) - Log10(DrawGraph1.Domain().YMin)) / Scale)
-                mypSD.YMin = 10 ^ (Log10(DrawGraph1.Domain().YMin) - (Log10(DrawGraph1.Domain().YMax) - Log10(DrawGraph1.Domain().YMin)) / Scale)
+                TempDomain.YMax = 10 ^ (Log10(DrawGraph1.Domain().YMax) - (Log10(DrawGraph1.Domain().YMax) - Log10(DrawGraph1.Domain().YMin)) / Scale)
+                TempDomain.YMin = 10 ^ (Log10(DrawGraph1.Domain().YMin) - (Log10(DrawGraph1.Domain().YMax) - Log10(DrawGraph1.Domain().YMin)) / Scale)
         End Select
 
-        DrawGraph1.Domain = mypSD
+        DrawGraph1.Domain = TempDomain
         ReDraw()
     End Sub
 
     Private Sub MnuOptionRight_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuOptionRight.Click
-        Dim mypSD As DrawGraph.StructureDomain = DrawGraph1.Domain()
+        Dim TempDomain As DrawGraph.StructureDomain = DrawGraph1.Domain()
         Dim Scale As Double
 
         If MnuOptionMoveWidely.Checked Then
@@ -480,19 +478,19 @@ Partial Public Class GraphAnalyzer
 
         Select Case DrawGraph1.ScaleMode
             Case DrawGraph.EnumScaleMode.XY, DrawGraph.EnumScaleMode.LogY
-                mypSD.XMax = DrawGraph1.Domain().XMax + (DrawGraph1.Domain().XMax - DrawGraph1.Domain().XMin) / Scale
-                mypSD.XMin = DrawGraph1.Domain().XMin + (DrawGraph1.Domain().XMax - DrawGraph1.Domain().XMin) / Scale
+                TempDomain.XMax = DrawGraph1.Domain().XMax + (DrawGraph1.Domain().XMax - DrawGraph1.Domain().XMin) / Scale
+                TempDomain.XMin = DrawGraph1.Domain().XMin + (DrawGraph1.Domain().XMax - DrawGraph1.Domain().XMin) / Scale
             Case DrawGraph.EnumScaleMode.LogX, DrawGraph.EnumScaleMode.LogXY
-                mypSD.XMax = 10 ^ (Log10(DrawGraph1.Domain().XMax) + (Log10(DrawGraph1.Domain().XMax) - Log10(DrawGraph1.Domain().XMin)) / Scale)
-                mypSD.XMin = 10 ^ (Log10(DrawGraph1.Domain().XMin) + (Log10(DrawGraph1.Domain().XMax) - Log10(DrawGraph1.Domain().XMin)) / Scale)
+                TempDomain.XMax = 10 ^ (Log10(DrawGraph1.Domain().XMax) + (Log10(DrawGraph1.Domain().XMax) - Log10(DrawGraph1.Domain().XMin)) / Scale)
+                TempDomain.XMin = 10 ^ (Log10(DrawGraph1.Domain().XMin) + (Log10(DrawGraph1.Domain().XMax) - Log10(DrawGraph1.Domain().XMin)) / Scale)
         End Select
 
-        DrawGraph1.Domain = mypSD
+        DrawGraph1.Domain = TempDomain
         ReDraw()
     End Sub
 
     Private Sub MnuOptionLeft_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuOptionLeft.Click
-        Dim mypSD As DrawGraph.StructureDomain = DrawGraph1.Domain()
+        Dim TempDomain As DrawGraph.StructureDomain = DrawGraph1.Domain()
 
         Dim Scale As Double
 
@@ -504,19 +502,19 @@ Partial Public Class GraphAnalyzer
 
         Select Case DrawGraph1.ScaleMode
             Case DrawGraph.EnumScaleMode.XY, DrawGraph.EnumScaleMode.LogY
-                mypSD.XMax = DrawGraph1.Domain().XMax - (DrawGraph1.Domain().XMax - DrawGraph1.Domain().XMin) / Scale
-                mypSD.XMin = DrawGraph1.Domain().XMin - (DrawGraph1.Domain().XMax - DrawGraph1.Domain().XMin) / Scale
+                TempDomain.XMax = DrawGraph1.Domain().XMax - (DrawGraph1.Domain().XMax - DrawGraph1.Domain().XMin) / Scale
+                TempDomain.XMin = DrawGraph1.Domain().XMin - (DrawGraph1.Domain().XMax - DrawGraph1.Domain().XMin) / Scale
             Case DrawGraph.EnumScaleMode.LogX, DrawGraph.EnumScaleMode.LogXY
-                mypSD.XMax = 10 ^ (Log10(DrawGraph1.Domain().XMax) - (Log10(DrawGraph1.Domain().XMax) - Log10(DrawGraph1.Domain().XMin)) / Scale)
-                mypSD.XMin = 10 ^ (Log10(DrawGraph1.Domain().XMin) - (Log10(DrawGraph1.Domain().XMax) - Log10(DrawGraph1.Domain().XMin)) / Scale)
+                TempDomain.XMax = 10 ^ (Log10(DrawGraph1.Domain().XMax) - (Log10(DrawGraph1.Domain().XMax) - Log10(DrawGraph1.Domain().XMin)) / Scale)
+                TempDomain.XMin = 10 ^ (Log10(DrawGraph1.Domain().XMin) - (Log10(DrawGraph1.Domain().XMax) - Log10(DrawGraph1.Domain().XMin)) / Scale)
         End Select
 
-        DrawGraph1.Domain = mypSD
+        DrawGraph1.Domain = TempDomain
         ReDraw()
     End Sub
 
     Private Sub MnuOptionBroaderXY_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuOptionBroaderXY.Click
-        Dim mypSD As DrawGraph.StructureDomain = DrawGraph1.Domain()
+        Dim TempDomain As DrawGraph.StructureDomain = DrawGraph1.Domain()
         Dim Scale As Double
 
         If MnuOptionMoveWidely.Checked Then
@@ -530,29 +528,29 @@ Partial Public Class GraphAnalyzer
                 ' Each side moves inward by span/Scale, so the range shrinks by 2/Scale of its
                 ' width. -10..10 becomes -9..9 with Scale 20 and -5..5 with Scale 4. Because Scale
                 ' is at least 4, at most half the width is removed and XMin stays below XMax.
-                mypSD.XMax = DrawGraph1.Domain().XMax - (DrawGraph1.Domain().XMax - DrawGraph1.Domain().XMin) / Scale
-                mypSD.XMin = DrawGraph1.Domain().XMin + (DrawGraph1.Domain().XMax - DrawGraph1.Domain().XMin) / Scale
+                TempDomain.XMax = DrawGraph1.Domain().XMax - (DrawGraph1.Domain().XMax - DrawGraph1.Domain().XMin) / Scale
+                TempDomain.XMin = DrawGraph1.Domain().XMin + (DrawGraph1.Domain().XMax - DrawGraph1.Domain().XMin) / Scale
             Case DrawGraph.EnumScaleMode.LogX, DrawGraph.EnumScaleMode.LogXY
-                mypSD.XMax = 10 ^ (Log10(DrawGraph1.Domain().XMax) - (Log10(DrawGraph1.Domain().XMax) - Log10(DrawGraph1.Domain().XMin)) / Scale)
-                mypSD.XMin = 10 ^ (Log10(DrawGraph1.Domain().XMin) + (Log10(DrawGraph1.Domain().XMax) - Log10(DrawGraph1.Domain().XMin)) / Scale)
+                TempDomain.XMax = 10 ^ (Log10(DrawGraph1.Domain().XMax) - (Log10(DrawGraph1.Domain().XMax) - Log10(DrawGraph1.Domain().XMin)) / Scale)
+                TempDomain.XMin = 10 ^ (Log10(DrawGraph1.Domain().XMin) + (Log10(DrawGraph1.Domain().XMax) - Log10(DrawGraph1.Domain().XMin)) / Scale)
         End Select
         ' The y axis is handled in a separate Select because which axis is logarithmic depends on
         ' the mode. LogX keeps y linear and LogY keeps x linear.
         Select Case DrawGraph1.ScaleMode
             Case DrawGraph.EnumScaleMode.XY, DrawGraph.EnumScaleMode.LogX
-                mypSD.YMax = DrawGraph1.Domain().YMax - (DrawGraph1.Domain().YMax - DrawGraph1.Domain().YMin) / Scale
-                mypSD.YMin = DrawGraph1.Domain().YMin + (DrawGraph1.Domain().YMax - DrawGraph1.Domain().YMin) / Scale
+                TempDomain.YMax = DrawGraph1.Domain().YMax - (DrawGraph1.Domain().YMax - DrawGraph1.Domain().YMin) / Scale
+                TempDomain.YMin = DrawGraph1.Domain().YMin + (DrawGraph1.Domain().YMax - DrawGraph1.Domain().YMin) / Scale
             Case DrawGraph.EnumScaleMode.LogY, DrawGraph.EnumScaleMode.LogXY
-                mypSD.YMax = 10 ^ (Log10(DrawGraph1.Domain().YMax) - (Log10(DrawGraph1.Domain().YMax) - Log10(DrawGraph1.Domain().YMin)) / Scale)
-                mypSD.YMin = 10 ^ (Log10(DrawGraph1.Domain().YMin) + (Log10(DrawGraph1.Domain().YMax) - Log10(DrawGraph1.Domain().YMin)) / Scale)
+                TempDomain.YMax = 10 ^ (Log10(DrawGraph1.Domain().YMax) - (Log10(DrawGraph1.Domain().YMax) - Log10(DrawGraph1.Domain().YMin)) / Scale)
+                TempDomain.YMin = 10 ^ (Log10(DrawGraph1.Domain().YMin) + (Log10(DrawGraph1.Domain().YMax) - Log10(DrawGraph1.Domain().YMin)) / Scale)
         End Select
 
-        DrawGraph1.Domain = mypSD
+        DrawGraph1.Domain = TempDomain
         ReDraw()
     End Sub
 
     Private Sub MnuOptionNarrowerXY_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuOptionNarrowerXY.Click
-        Dim mypSD As DrawGraph.StructureDomain = DrawGraph1.Domain()
+        Dim TempDomain As DrawGraph.StructureDomain = DrawGraph1.Domain()
         Dim Scale As Double
 
         If MnuOptionMoveWidely.Checked Then
@@ -565,22 +563,22 @@ Partial Public Class GraphAnalyzer
             Case DrawGraph.EnumScaleMode.XY, DrawGraph.EnumScaleMode.LogY
                 ' Each side moves outward by span/Scale. -10..10 becomes -11..11 with Scale 20 and
                 ' -15..15 with Scale 4.
-                mypSD.XMax = DrawGraph1.Domain().XMax + (DrawGraph1.Domain().XMax - DrawGraph1.Domain().XMin) / Scale
-                mypSD.XMin = DrawGraph1.Domain().XMin - (DrawGraph1.Domain().XMax - DrawGraph1.Domain().XMin) / Scale
+                TempDomain.XMax = DrawGraph1.Domain().XMax + (DrawGraph1.Domain().XMax - DrawGraph1.Domain().XMin) / Scale
+                TempDomain.XMin = DrawGraph1.Domain().XMin - (DrawGraph1.Domain().XMax - DrawGraph1.Domain().XMin) / Scale
             Case DrawGraph.EnumScaleMode.LogX, DrawGraph.EnumScaleMode.LogXY
-                mypSD.XMax = 10 ^ (Log10(DrawGraph1.Domain().XMax) + (Log10(DrawGraph1.Domain().XMax) - Log10(DrawGraph1.Domain().XMin)) / Scale)
-                mypSD.XMin = 10 ^ (Log10(DrawGraph1.Domain().XMin) - (Log10(DrawGraph1.Domain().XMax) - Log10(DrawGraph1.Domain().XMin)) / Scale)
+                TempDomain.XMax = 10 ^ (Log10(DrawGraph1.Domain().XMax) + (Log10(DrawGraph1.Domain().XMax) - Log10(DrawGraph1.Domain().XMin)) / Scale)
+                TempDomain.XMin = 10 ^ (Log10(DrawGraph1.Domain().XMin) - (Log10(DrawGraph1.Domain().XMax) - Log10(DrawGraph1.Domain().XMin)) / Scale)
         End Select
         Select Case DrawGraph1.ScaleMode
             Case DrawGraph.EnumScaleMode.XY, DrawGraph.EnumScaleMode.LogX
-                mypSD.YMax = DrawGraph1.Domain().YMax + (DrawGraph1.Domain().YMax - DrawGraph1.Domain().YMin) / Scale
-                mypSD.YMin = DrawGraph1.Domain().YMin - (DrawGraph1.Domain().YMax - DrawGraph1.Domain().YMin) / Scale
+                TempDomain.YMax = DrawGraph1.Domain().YMax + (DrawGraph1.Domain().YMax - DrawGraph1.Domain().YMin) / Scale
+                TempDomain.YMin = DrawGraph1.Domain().YMin - (DrawGraph1.Domain().YMax - DrawGraph1.Domain().YMin) / Scale
             Case DrawGraph.EnumScaleMode.LogY, DrawGraph.EnumScaleMode.LogXY
-                mypSD.YMax = 10 ^ (Log10(DrawGraph1.Domain().YMax) + (Log10(DrawGraph1.Domain().YMax) - Log10(DrawGraph1.Domain().YMin)) / Scale)
-                mypSD.YMin = 10 ^ (Log10(DrawGraph1.Domain().YMin) - (Log10(DrawGraph1.Domain().YMax) - Log10(DrawGraph1.Domain().YMin)) / Scale)
+                TempDomain.YMax = 10 ^ (Log10(DrawGraph1.Domain().YMax) + (Log10(DrawGraph1.Domain().YMax) - Log10(DrawGraph1.Domain().YMin)) / Scale)
+                TempDomain.YMin = 10 ^ (Log10(DrawGraph1.Domain().YMin) - (Log10(DrawGraph1.Domain().YMax) - Log10(DrawGraph1.Domain().YMin)) / Scale)
         End Select
 
-        DrawGraph1.Domain = mypSD
+        DrawGraph1.Domain = TempDomain
         ReDraw()
     End Sub
 #End Region

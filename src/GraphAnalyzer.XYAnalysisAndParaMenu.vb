@@ -609,7 +609,7 @@ Partial Public Class GraphAnalyzer
     End Sub
 
     Private Sub MnuParaRootX_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuParaRootX.Click
-        Dim myY() As Double
+        Dim myT() As Double
         Dim mys As New Solver
         Dim i As Integer
 
@@ -618,27 +618,27 @@ Partial Public Class GraphAnalyzer
         TextBox1.Text += vbCrLf & "x軸との交点" & vbCrLf
         ' Crossings with the x-axis are the t where y(t)=0. The search runs over the t domain, not
         ' the x domain, and the array holds t values.
-        myY = mys.Roots( _
+        myT = mys.Roots( _
                 myFormulaParaY, _
                 DrawGraph1.Domain.TMin, _
                 DrawGraph1.Domain.TMax, _
                 Solver.EnumDirection.Up _
             )
-        If (myY.Length <> 1) Or (Not Double.IsNaN(myY(0))) Then
-            For i = 0 To myY.Length - 1
-                TextBox1.Text += "t" & CStr(i + 1) & "=" & myY(i) & vbCrLf
+        If (myT.Length <> 1) Or (Not Double.IsNaN(myT(0))) Then
+            For i = 0 To myT.Length - 1
+                TextBox1.Text += "t" & CStr(i + 1) & "=" & myT(i) & vbCrLf
                 ' x is evaluated at each t found, to locate the crossing on the plane.
-                TextBox1.Text += "  x=" & myFormulaParaX.CalcF(myY(i)) & vbCrLf
+                TextBox1.Text += "  x=" & myFormulaParaX.CalcF(myT(i)) & vbCrLf
             Next
 
-            ColoringPara(myY, True)
+            ColoringPara(myT, True)
         Else
             TextBox1.Text += "ありませんでした。" & vbCrLf
         End If
     End Sub
 
     Private Sub MnuParaRootY_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuParaRootY.Click
-        Dim myX() As Double
+        Dim myT() As Double
         Dim mys As New Solver
         Dim i As Integer
 
@@ -646,26 +646,26 @@ Partial Public Class GraphAnalyzer
 
         TextBox1.Text += vbCrLf & "y軸との交点" & vbCrLf
         ' Crossings with the y-axis are the t where x(t)=0, searched over the t domain.
-        myX = mys.Roots( _
+        myT = mys.Roots( _
                 myFormulaParaX, _
                 DrawGraph1.Domain.TMin, _
                 DrawGraph1.Domain.TMax, _
                 Solver.EnumDirection.Up _
             )
-        If (myX.Length <> 1) Or (Not Double.IsNaN(myX(0))) Then
-            For i = 0 To myX.Length - 1
-                TextBox1.Text += "t" & CStr(i + 1) & "=" & myX(i) & vbCrLf
-                TextBox1.Text += "  y=" & myFormulaParaY.CalcF(myX(i)) & vbCrLf
+        If (myT.Length <> 1) Or (Not Double.IsNaN(myT(0))) Then
+            For i = 0 To myT.Length - 1
+                TextBox1.Text += "t" & CStr(i + 1) & "=" & myT(i) & vbCrLf
+                TextBox1.Text += "  y=" & myFormulaParaY.CalcF(myT(i)) & vbCrLf
             Next
 
-            ColoringPara(myX, True)
+            ColoringPara(myT, True)
         Else
             TextBox1.Text += "ありませんでした。" & vbCrLf
         End If
     End Sub
 
     Private Sub MnuParaXMax_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuParaXMax.Click
-        Dim myY() As Double
+        Dim myT() As Double
         Dim mys As New Solver
         Dim i As Integer
 
@@ -674,20 +674,20 @@ Partial Public Class GraphAnalyzer
         TextBox1.Text += vbCrLf & "x軸方向の極大" & vbCrLf
         ' The maxima are those of x(t) as a function of t. Both coordinates are then printed for
         ' each t.
-        myY = mys.Maxs( _
+        myT = mys.Maxs( _
                 myFormulaParaX, _
                 DrawGraph1.Domain.TMin, _
                 DrawGraph1.Domain.TMax, _
                 Solver.EnumDirection.Up _
             )
-        If (myY.Length <> 1) Or (Not Double.IsNaN(myY(0))) Then
-            For i = 0 To myY.Length - 1
-                TextBox1.Text += "t" & CStr(i + 1) & "=" & myY(i) & vbCrLf
-                TextBox1.Text += "  x=" & myFormulaParaX.CalcF(myY(i)) & vbCrLf
-                TextBox1.Text += "  y=" & myFormulaParaY.CalcF(myY(i)) & vbCrLf
+        If (myT.Length <> 1) Or (Not Double.IsNaN(myT(0))) Then
+            For i = 0 To myT.Length - 1
+                TextBox1.Text += "t" & CStr(i + 1) & "=" & myT(i) & vbCrLf
+                TextBox1.Text += "  x=" & myFormulaParaX.CalcF(myT(i)) & vbCrLf
+                TextBox1.Text += "  y=" & myFormulaParaY.CalcF(myT(i)) & vbCrLf
             Next
 
-            ColoringPara(myY, True)
+            ColoringPara(myT, True)
         Else
             TextBox1.Text += "ありませんでした。" & vbCrLf
         End If
@@ -695,7 +695,7 @@ Partial Public Class GraphAnalyzer
     End Sub
 
     Private Sub MnuParaXMin_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuParaXMin.Click
-        Dim myY() As Double
+        Dim myT() As Double
         Dim mys As New Solver
         Dim i As Integer
 
@@ -703,20 +703,20 @@ Partial Public Class GraphAnalyzer
 
         TextBox1.Text += vbCrLf & "x軸方向の極小" & vbCrLf
         ' The minima of x(t) over the t domain. The array holds t values, not coordinates.
-        myY = mys.Mins( _
+        myT = mys.Mins( _
                 myFormulaParaX, _
                 DrawGraph1.Domain.TMin, _
                 DrawGraph1.Domain.TMax, _
                 Solver.EnumDirection.Up _
             )
-        If (myY.Length <> 1) Or (Not Double.IsNaN(myY(0))) Then
-            For i = 0 To myY.Length - 1
-                TextBox1.Text += "t" & CStr(i + 1) & "=" & myY(i) & vbCrLf
-                TextBox1.Text += "  x=" & myFormulaParaX.CalcF(myY(i)) & vbCrLf
-                TextBox1.Text += "  y=" & myFormulaParaY.CalcF(myY(i)) & vbCrLf
+        If (myT.Length <> 1) Or (Not Double.IsNaN(myT(0))) Then
+            For i = 0 To myT.Length - 1
+                TextBox1.Text += "t" & CStr(i + 1) & "=" & myT(i) & vbCrLf
+                TextBox1.Text += "  x=" & myFormulaParaX.CalcF(myT(i)) & vbCrLf
+                TextBox1.Text += "  y=" & myFormulaParaY.CalcF(myT(i)) & vbCrLf
             Next
 
-            ColoringPara(myY, True)
+            ColoringPara(myT, True)
         Else
             TextBox1.Text += "ありませんでした。" & vbCrLf
         End If
@@ -724,7 +724,7 @@ Partial Public Class GraphAnalyzer
     End Sub
 
     Private Sub MnuParaXMaxMin_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuParaXMaxMin.Click
-        Dim myY() As Double
+        Dim myT() As Double
         Dim mys As New Solver
         Dim i As Integer
 
@@ -732,28 +732,28 @@ Partial Public Class GraphAnalyzer
 
         TextBox1.Text += vbCrLf & "x軸方向の極大極小" & vbCrLf
         ' Both maxima and minima of x(t), in one list of t values.
-        myY = mys.MaxMins( _
+        myT = mys.MaxMins( _
                 myFormulaParaX, _
                 DrawGraph1.Domain.TMin, _
                 DrawGraph1.Domain.TMax, _
                 Solver.EnumDirection.Up _
             )
 
-        If (myY.Length <> 1) Or (Not Double.IsNaN(myY(0))) Then
-            For i = 0 To myY.Length - 1
-                TextBox1.Text += "t" & CStr(i + 1) & "=" & myY(i) & vbCrLf
-                TextBox1.Text += "  x=" & myFormulaParaX.CalcF(myY(i)) & vbCrLf
-                TextBox1.Text += "  y=" & myFormulaParaY.CalcF(myY(i)) & vbCrLf
+        If (myT.Length <> 1) Or (Not Double.IsNaN(myT(0))) Then
+            For i = 0 To myT.Length - 1
+                TextBox1.Text += "t" & CStr(i + 1) & "=" & myT(i) & vbCrLf
+                TextBox1.Text += "  x=" & myFormulaParaX.CalcF(myT(i)) & vbCrLf
+                TextBox1.Text += "  y=" & myFormulaParaY.CalcF(myT(i)) & vbCrLf
             Next
 
-            ColoringPara(myY, True)
+            ColoringPara(myT, True)
         Else
             TextBox1.Text += "ありませんでした。" & vbCrLf
         End If
     End Sub
 
     Private Sub MnuParaYMax_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuParaYMax.Click
-        Dim myY() As Double
+        Dim myT() As Double
         Dim mys As New Solver
         Dim i As Integer
 
@@ -762,20 +762,20 @@ Partial Public Class GraphAnalyzer
         TextBox1.Text += vbCrLf & "y軸方向の極大" & vbCrLf
         ' The maxima of y(t) over the t domain. Each result is a t value and is printed with both
         ' coordinates.
-        myY = mys.Maxs( _
+        myT = mys.Maxs( _
                 myFormulaParaY, _
                 DrawGraph1.Domain.TMin, _
                 DrawGraph1.Domain.TMax, _
                 Solver.EnumDirection.Up _
             )
-        If (myY.Length <> 1) Or (Not Double.IsNaN(myY(0))) Then
-            For i = 0 To myY.Length - 1
-                TextBox1.Text += "t" & CStr(i + 1) & "=" & myY(i) & vbCrLf
-                TextBox1.Text += "  x=" & myFormulaParaX.CalcF(myY(i)) & vbCrLf
-                TextBox1.Text += "  y=" & myFormulaParaY.CalcF(myY(i)) & vbCrLf
+        If (myT.Length <> 1) Or (Not Double.IsNaN(myT(0))) Then
+            For i = 0 To myT.Length - 1
+                TextBox1.Text += "t" & CStr(i + 1) & "=" & myT(i) & vbCrLf
+                TextBox1.Text += "  x=" & myFormulaParaX.CalcF(myT(i)) & vbCrLf
+                TextBox1.Text += "  y=" & myFormulaParaY.CalcF(myT(i)) & vbCrLf
             Next
 
-            ColoringPara(myY, True)
+            ColoringPara(myT, True)
         Else
             TextBox1.Text += "ありませんでした。" & vbCrLf
         End If

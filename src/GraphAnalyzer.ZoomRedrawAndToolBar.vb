@@ -7,33 +7,33 @@ Partial Public Class GraphAnalyzer
 #Region "拡大・縮小・各軸でのスケールの倍率を変更するサブルーチン群"
     ''' <summary>
     ''' Broader narrows the visible range, so the graph looks magnified. Each side moves inward by
-    ''' width / UpperLower. With -10..10 and a step of 20, the range becomes -9..9; with a step of
+    ''' width / Scale. With -10..10 and a step of 20, the range becomes -9..9; with a step of
     ''' 4, it becomes -5..5.
     ''' </summary>
     Private Sub MnuOptionBroaderX_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuOptionBroaderX.Click
         Dim TempDomain As DrawGraph.StructureDomain = DrawGraph1.Domain
         '倍率の設定
-        Dim UpperLower As Double
+        Dim Scale As Double
         ' When MnuOptionMoveWidely is checked, each side moves by a quarter of the width instead
         ' of a twentieth.
         If MnuOptionMoveWidely.Checked Then
-            UpperLower = 4
+            Scale = 4
         Else
-            UpperLower = 20
+            Scale = 20
         End If
 
         ' X is linear in the XY and LogY modes. Any other ScaleMode leaves the domain unchanged
         ' but still redraws.
         Select Case DrawGraph1.ScaleMode
             Case DrawGraph.EnumScaleMode.XY, DrawGraph.EnumScaleMode.LogY
-                TempDomain.XMax = DrawGraph1.Domain.XMax - (DrawGraph1.Domain.XMax - DrawGraph1.Domain.XMin) / UpperLower
-                TempDomain.XMin = DrawGraph1.Domain.XMin + (DrawGraph1.Domain.XMax - DrawGraph1.Domain.XMin) / UpperLower
+                TempDomain.XMax = DrawGraph1.Domain.XMax - (DrawGraph1.Domain.XMax - DrawGraph1.Domain.XMin) / Scale
+                TempDomain.XMin = DrawGraph1.Domain.XMin + (DrawGraph1.Domain.XMax - DrawGraph1.Domain.XMin) / Scale
             ' On a log axis the step is taken in log10 space, so both bounds must be above zero.
             ' For 1..10000 (log 0..4) with a step of 4, each side moves by one decade, giving
             ' 10..1000.
             Case DrawGraph.EnumScaleMode.LogX, DrawGraph.EnumScaleMode.LogXY
-                TempDomain.XMax = 10 ^ (Math.Log10(DrawGraph1.Domain.XMax) - (Math.Log10(DrawGraph1.Domain.XMax) - Math.Log10(DrawGraph1.Domain.XMin)) / UpperLower)
-                TempDomain.XMin = 10 ^ (Math.Log10(DrawGraph1.Domain.XMin) + (Math.Log10(DrawGraph1.Domain.XMax) - Math.Log10(DrawGraph1.Domain.XMin)) / UpperLower)
+                TempDomain.XMax = 10 ^ (Math.Log10(DrawGraph1.Domain.XMax) - (Math.Log10(DrawGraph1.Domain.XMax) - Math.Log10(DrawGraph1.Domain.XMin)) / Scale)
+                TempDomain.XMin = 10 ^ (Math.Log10(DrawGraph1.Domain.XMin) + (Math.Log10(DrawGraph1.Domain.XMax) - Math.Log10(DrawGraph1.Domain.XMin)) / Scale)
         End Select
 
         ' The edited copy is written back as a whole, so the control receives both new bounds at
@@ -49,20 +49,20 @@ Partial Public Class GraphAnalyzer
     Private Sub MnuOptionBroaderY_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuOptionBroaderY.Click
         Dim TempDomain As DrawGraph.StructureDomain = DrawGraph1.Domain
         '倍率の設定
-        Dim UpperLower As Double
+        Dim Scale As Double
         If MnuOptionMoveWidely.Checked Then
-            UpperLower = 4
+            Scale = 4
         Else
-            UpperLower = 20
+            Scale = 20
         End If
 
         Select Case DrawGraph1.ScaleMode
             Case DrawGraph.EnumScaleMode.XY, DrawGraph.EnumScaleMode.LogX
-                TempDomain.YMax = DrawGraph1.Domain.YMax - (DrawGraph1.Domain.YMax - DrawGraph1.Domain.YMin) / UpperLower
-                TempDomain.YMin = DrawGraph1.Domain.YMin + (DrawGraph1.Domain.YMax - DrawGraph1.Domain.YMin) / UpperLower
+                TempDomain.YMax = DrawGraph1.Domain.YMax - (DrawGraph1.Domain.YMax - DrawGraph1.Domain.YMin) / Scale
+                TempDomain.YMin = DrawGraph1.Domain.YMin + (DrawGraph1.Domain.YMax - DrawGraph1.Domain.YMin) / Scale
             Case DrawGraph.EnumScaleMode.LogY, DrawGraph.EnumScaleMode.LogXY
-                TempDomain.YMax = 10 ^ (Math.Log10(DrawGraph1.Domain.YMax) - (Math.Log10(DrawGraph1.Domain.YMax) - Math.Log10(DrawGraph1.Domain.YMin)) / UpperLower)
-                TempDomain.YMin = 10 ^ (Math.Log10(DrawGraph1.Domain.YMin) + (Math.Log10(DrawGraph1.Domain.YMax) - Math.Log10(DrawGraph1.Domain.YMin)) / UpperLower)
+                TempDomain.YMax = 10 ^ (Math.Log10(DrawGraph1.Domain.YMax) - (Math.Log10(DrawGraph1.Domain.YMax) - Math.Log10(DrawGraph1.Domain.YMin)) / Scale)
+                TempDomain.YMin = 10 ^ (Math.Log10(DrawGraph1.Domain.YMin) + (Math.Log10(DrawGraph1.Domain.YMax) - Math.Log10(DrawGraph1.Domain.YMin)) / Scale)
         End Select
 
         DrawGraph1.Domain = TempDomain
@@ -70,28 +70,28 @@ Partial Public Class GraphAnalyzer
     End Sub
 
     ''' <summary>
-    ''' Narrower widens the visible range by width / UpperLower on each side. With -10..10 and a
+    ''' Narrower widens the visible range by width / Scale on each side. With -10..10 and a
     ''' step of 20, the range becomes -11..11.
     ''' </summary>
     Private Sub MnuOptionNarrowerX_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuOptionNarrowerX.Click
         Dim TempDomain As DrawGraph.StructureDomain = DrawGraph1.Domain
         '倍率の設定
-        Dim UpperLower As Double
+        Dim Scale As Double
         If MnuOptionMoveWidely.Checked Then
-            UpperLower = 4
+            Scale = 4
         Else
-            UpperLower = 20
+            Scale = 20
         End If
 
         Select Case DrawGraph1.ScaleMode
             Case DrawGraph.EnumScaleMode.XY, DrawGraph.EnumScaleMode.LogY
-                TempDomain.XMax = DrawGraph1.Domain.XMax + (DrawGraph1.Domain.XMax - DrawGraph1.Domain.XMin) / UpperLower
-                TempDomain.XMin = DrawGraph1.Domain.XMin - (DrawGraph1.Domain.XMax - DrawGraph1.Domain.XMin) / UpperLower
+                TempDomain.XMax = DrawGraph1.Domain.XMax + (DrawGraph1.Domain.XMax - DrawGraph1.Domain.XMin) / Scale
+                TempDomain.XMin = DrawGraph1.Domain.XMin - (DrawGraph1.Domain.XMax - DrawGraph1.Domain.XMin) / Scale
             ' The range widens in log10 space: 10..1000 with a step of 4 becomes 10^0.5..10^3.5.
             ' Both bounds must stay above zero.
             Case DrawGraph.EnumScaleMode.LogX, DrawGraph.EnumScaleMode.LogXY
-                TempDomain.XMax = 10 ^ (Math.Log10(DrawGraph1.Domain.XMax) + (Math.Log10(DrawGraph1.Domain.XMax) - Math.Log10(DrawGraph1.Domain.XMin)) / UpperLower)
-                TempDomain.XMin = 10 ^ (Math.Log10(DrawGraph1.Domain.XMin) - (Math.Log10(DrawGraph1.Domain.XMax) - Math.Log10(DrawGraph1.Domain.XMin)) / UpperLower)
+                TempDomain.XMax = 10 ^ (Math.Log10(DrawGraph1.Domain.XMax) + (Math.Log10(DrawGraph1.Domain.XMax) - Math.Log10(DrawGraph1.Domain.XMin)) / Scale)
+                TempDomain.XMin = 10 ^ (Math.Log10(DrawGraph1.Domain.XMin) - (Math.Log10(DrawGraph1.Domain.XMax) - Math.Log10(DrawGraph1.Domain.XMin)) / Scale)
         End Select
 
         DrawGraph1.Domain = TempDomain
@@ -104,20 +104,20 @@ Partial Public Class GraphAnalyzer
     Private Sub MnuOptionNarrowerY_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MnuOptionNarrowerY.Click
         Dim TempDomain As DrawGraph.StructureDomain = DrawGraph1.Domain
         '倍率の設定
-        Dim UpperLower As Double
+        Dim Scale As Double
         If MnuOptionMoveWidely.Checked Then
-            UpperLower = 4
+            Scale = 4
         Else
-            UpperLower = 20
+            Scale = 20
         End If
 
         Select Case DrawGraph1.ScaleMode
             Case DrawGraph.EnumScaleMode.XY, DrawGraph.EnumScaleMode.LogX
-                TempDomain.YMax = DrawGraph1.Domain.YMax + (DrawGraph1.Domain.YMax - DrawGraph1.Domain.YMin) / UpperLower
-                TempDomain.YMin = DrawGraph1.Domain.YMin - (DrawGraph1.Domain.YMax - DrawGraph1.Domain.YMin) / UpperLower
+                TempDomain.YMax = DrawGraph1.Domain.YMax + (DrawGraph1.Domain.YMax - DrawGraph1.Domain.YMin) / Scale
+                TempDomain.YMin = DrawGraph1.Domain.YMin - (DrawGraph1.Domain.YMax - DrawGraph1.Domain.YMin) / Scale
             Case DrawGraph.EnumScaleMode.LogY, DrawGraph.EnumScaleMode.LogXY
-                TempDomain.YMax = 10 ^ (Math.Log10(DrawGraph1.Domain.YMax) + (Math.Log10(DrawGraph1.Domain.YMax) - Math.Log10(DrawGraph1.Domain.YMin)) / UpperLower)
-                TempDomain.YMin = 10 ^ (Math.Log10(DrawGraph1.Domain.YMin) - (Math.Log10(DrawGraph1.Domain.YMax) - Math.Log10(DrawGraph1.Domain.YMin)) / UpperLower)
+                TempDomain.YMax = 10 ^ (Math.Log10(DrawGraph1.Domain.YMax) + (Math.Log10(DrawGraph1.Domain.YMax) - Math.Log10(DrawGraph1.Domain.YMin)) / Scale)
+                TempDomain.YMin = 10 ^ (Math.Log10(DrawGraph1.Domain.YMin) - (Math.Log10(DrawGraph1.Domain.YMax) - Math.Log10(DrawGraph1.Domain.YMin)) / Scale)
         End Select
 
         DrawGraph1.Domain = TempDomain

@@ -8,7 +8,7 @@ Public Class DrawGraph
     ''' </summary>
     Private myScaleMode As EnumScaleMode = EnumScaleMode.XY
     Private myDomain As StructureDomain
-    Private f As New Font("Times New Roman", 10, FontStyle.Regular)
+    Private myFont As New Font("Times New Roman", 10, FontStyle.Regular)
     Private myPointX As Integer
     Private myPointY As Integer
     Private myIsThrowException As Boolean = True
@@ -387,7 +387,6 @@ Public Class DrawGraph
         Dim i As Integer
         ' Drawing works on a clone, so the FofX passed in is not used for the main evaluation.
         Dim f As FofX = formula.Clone
-        f.DiffDelta = f.DiffDelta
         ' When IsThrowException is False this only returns False, and drawing carries on with the
         ' formula that failed to build.
         If f.MakeFErrorOccured = True Then ThrowExceptionBoolean(1)
@@ -944,11 +943,11 @@ Public Class DrawGraph
                             ' axis is above the top edge the label goes to the top, and when it is
                             ' below the bottom edge the label goes 15 px above the bottom.
                             If Me.YPixel(0) > 0 And Me.YPixel(0) < Me.Height - 20 Then
-                                g.DrawString(x, f, Brushes.Black, Me.XPixel(x), Me.YPixel(0))
+                                g.DrawString(x, myFont, Brushes.Black, Me.XPixel(x), Me.YPixel(0))
                             ElseIf Me.YPixel(0) <= 0 Then
-                                g.DrawString(x, f, Brushes.Black, Me.XPixel(x), Me.YPixel(Me.myDomain.YMax))
+                                g.DrawString(x, myFont, Brushes.Black, Me.XPixel(x), Me.YPixel(Me.myDomain.YMax))
                             Else
-                                g.DrawString(x, f, Brushes.Black, Me.XPixel(x), Me.YPixel(Me.myDomain.YMin) - 15)
+                                g.DrawString(x, myFont, Brushes.Black, Me.XPixel(x), Me.YPixel(Me.myDomain.YMin) - 15)
                             End If
                         End If
                     Next x
@@ -961,7 +960,7 @@ Public Class DrawGraph
                             g.DrawLine(Pens.Black, Me.XPixel(x), Me.YPixel(0), Me.XPixel(x), Me.YPixel(0) - 1)
                             ' On a log Y axis y = 0 has no pixel, so X labels always go along the
                             ' bottom.
-                            g.DrawString(x, f, Brushes.Black, Me.XPixel(x), Me.YPixel(Me.myDomain.YMin) - 15)
+                            g.DrawString(x, myFont, Brushes.Black, Me.XPixel(x), Me.YPixel(Me.myDomain.YMin) - 15)
                         End If
                     Next x
                 Case EnumScaleMode.LogX
@@ -974,31 +973,31 @@ Public Class DrawGraph
                         g.DrawLine(New Pen(Me.myColorScaleLine), Me.XPixel(x), Me.YPixel(Me.myDomain.YMin), Me.XPixel(x), Me.YPixel(Me.myDomain.YMax))
                         g.DrawLine(Pens.Black, Me.XPixel(x), Me.YPixel(0), Me.XPixel(x), Me.YPixel(0) - 1)
                         If Me.YPixel(0) > 0 And Me.YPixel(0) < Me.Height - 20 Then
-                            g.DrawString(x, f, Brushes.Black, Me.XPixel(x), Me.YPixel(0))
+                            g.DrawString(x, myFont, Brushes.Black, Me.XPixel(x), Me.YPixel(0))
                         ElseIf Me.YPixel(0) <= 0 Then
-                            g.DrawString(x, f, Brushes.Black, Me.XPixel(x), Me.YPixel(Me.myDomain.YMax))
+                            g.DrawString(x, myFont, Brushes.Black, Me.XPixel(x), Me.YPixel(Me.myDomain.YMax))
                         Else
-                            g.DrawString(x, f, Brushes.Black, Me.XPixel(x), Me.YPixel(Me.myDomain.YMin) - 15)
+                            g.DrawString(x, myFont, Brushes.Black, Me.XPixel(x), Me.YPixel(Me.myDomain.YMin) - 15)
                         End If
                         x = 2 * x : x = Format(x, "0.00000000e00")
                         g.DrawLine(New Pen(Me.myColorScaleLine), Me.XPixel(x), Me.YPixel(Me.myDomain.YMin), Me.XPixel(x), Me.YPixel(Me.myDomain.YMax))
                         g.DrawLine(Pens.Black, Me.XPixel(x), Me.YPixel(0), Me.XPixel(x), Me.YPixel(0) - 1)
                         If Me.YPixel(0) > 0 And Me.YPixel(0) < Me.Height - 20 Then
-                            g.DrawString(x, f, Brushes.Black, Me.XPixel(x), Me.YPixel(0))
+                            g.DrawString(x, myFont, Brushes.Black, Me.XPixel(x), Me.YPixel(0))
                         ElseIf Me.YPixel(0) <= 0 Then
-                            g.DrawString(x, f, Brushes.Black, Me.XPixel(x), Me.YPixel(Me.myDomain.YMax))
+                            g.DrawString(x, myFont, Brushes.Black, Me.XPixel(x), Me.YPixel(Me.myDomain.YMax))
                         Else
-                            g.DrawString(x, f, Brushes.Black, Me.XPixel(x), Me.YPixel(Me.myDomain.YMin) - 15)
+                            g.DrawString(x, myFont, Brushes.Black, Me.XPixel(x), Me.YPixel(Me.myDomain.YMin) - 15)
                         End If
                         x = 2.5 * x : x = Format(x, "0.00000000e00")
                         g.DrawLine(New Pen(Me.myColorScaleLine), Me.XPixel(x), Me.YPixel(Me.myDomain.YMin), Me.XPixel(x), Me.YPixel(Me.myDomain.YMax))
                         g.DrawLine(Pens.Black, Me.XPixel(x), Me.YPixel(0), Me.XPixel(x), Me.YPixel(0) - 1)
                         If Me.YPixel(0) > 0 And Me.YPixel(0) < Me.Height - 20 Then
-                            g.DrawString(x, f, Brushes.Black, Me.XPixel(x), Me.YPixel(0))
+                            g.DrawString(x, myFont, Brushes.Black, Me.XPixel(x), Me.YPixel(0))
                         ElseIf Me.YPixel(0) <= 0 Then
-                            g.DrawString(x, f, Brushes.Black, Me.XPixel(x), Me.YPixel(Me.myDomain.YMax))
+                            g.DrawString(x, myFont, Brushes.Black, Me.XPixel(x), Me.YPixel(Me.myDomain.YMax))
                         Else
-                            g.DrawString(x, f, Brushes.Black, Me.XPixel(x), Me.YPixel(Me.myDomain.YMin) - 15)
+                            g.DrawString(x, myFont, Brushes.Black, Me.XPixel(x), Me.YPixel(Me.myDomain.YMin) - 15)
                         End If
                         x = 2 * x : x = Format(x, "0.00000000e00")
                     Loop Until (x / 2) >= Me.myDomain.XMax
@@ -1008,15 +1007,15 @@ Public Class DrawGraph
                         g.DrawLine(New Pen(Me.myColorScaleLine), Me.XPixel(x), Me.YPixel(Me.myDomain.YMin), Me.XPixel(x), _
                             Me.YPixel(Me.myDomain.YMax))
                         g.DrawLine(Pens.Black, Me.XPixel(x), Me.YPixel(0), Me.XPixel(x), Me.YPixel(0) - 1)
-                        g.DrawString(x, f, Brushes.Black, Me.XPixel(x), Me.YPixel(Me.myDomain.YMin) - 15)
+                        g.DrawString(x, myFont, Brushes.Black, Me.XPixel(x), Me.YPixel(Me.myDomain.YMin) - 15)
                         x = 2 * x : x = Format(x, "0.00000000e00")
                         g.DrawLine(New Pen(Me.myColorScaleLine), Me.XPixel(x), Me.YPixel(Me.myDomain.YMin), Me.XPixel(x), Me.YPixel(Me.myDomain.YMax))
                         g.DrawLine(Pens.Black, Me.XPixel(x), Me.YPixel(0), Me.XPixel(x), Me.YPixel(0) - 1)
-                        g.DrawString(x, f, Brushes.Black, Me.XPixel(x), Me.YPixel(Me.myDomain.YMin) - 15)
+                        g.DrawString(x, myFont, Brushes.Black, Me.XPixel(x), Me.YPixel(Me.myDomain.YMin) - 15)
                         x = 2.5 * x : x = Format(x, "0.00000000e00")
                         g.DrawLine(New Pen(Me.myColorScaleLine), Me.XPixel(x), Me.YPixel(Me.myDomain.YMin), Me.XPixel(x), Me.YPixel(Me.myDomain.YMax))
                         g.DrawLine(Pens.Black, Me.XPixel(x), Me.YPixel(0), Me.XPixel(x), Me.YPixel(0) - 1)
-                        g.DrawString(x, f, Brushes.Black, Me.XPixel(x), Me.YPixel(Me.myDomain.YMin) - 15)
+                        g.DrawString(x, myFont, Brushes.Black, Me.XPixel(x), Me.YPixel(Me.myDomain.YMin) - 15)
                         x = 2 * x : x = Format(x, "0.00000000e00")
                     Loop Until (x / 2) >= Me.myDomain.XMax
             End Select
@@ -1031,11 +1030,11 @@ Public Class DrawGraph
                             ' Y labels follow the Y axis when it is on screen. Otherwise they sit
                             ' at the left edge or 20 px in from the right.
                             If Me.XPixel(0) > 0 And Me.XPixel(0) < Me.Width - 20 Then
-                                g.DrawString(y, f, Brushes.Black, Me.XPixel(0), Me.YPixel(y))
+                                g.DrawString(y, myFont, Brushes.Black, Me.XPixel(0), Me.YPixel(y))
                             ElseIf Me.XPixel(0) <= 0 Then
-                                g.DrawString(y, f, Brushes.Black, 0, Me.YPixel(y))
+                                g.DrawString(y, myFont, Brushes.Black, 0, Me.YPixel(y))
                             Else
-                                g.DrawString(y, f, Brushes.Black, Me.Width - 20, Me.YPixel(y))
+                                g.DrawString(y, myFont, Brushes.Black, Me.Width - 20, Me.YPixel(y))
                             End If
                         End If
                     Next y
@@ -1047,11 +1046,11 @@ Public Class DrawGraph
                             g.DrawLine(New Pen(Me.myColorScaleLine), Me.XPixel(Me.myDomain.XMin), Me.YPixel(y), Me.XPixel(Me.myDomain.XMax), Me.YPixel(y))
                             g.DrawLine(Pens.Black, Me.XPixel(0), Me.YPixel(y), Me.XPixel(0) + 1, Me.YPixel(y))
                             If Me.XPixel(0) > 0 And Me.XPixel(0) < Me.Width - 20 Then
-                                g.DrawString(y, f, Brushes.Black, Me.XPixel(0), Me.YPixel(y))
+                                g.DrawString(y, myFont, Brushes.Black, Me.XPixel(0), Me.YPixel(y))
                             ElseIf Me.XPixel(0) <= 0 Then
-                                g.DrawString(y, f, Brushes.Black, 0, Me.YPixel(y))
+                                g.DrawString(y, myFont, Brushes.Black, 0, Me.YPixel(y))
                             Else
-                                g.DrawString(y, f, Brushes.Black, Me.Width - 20, Me.YPixel(y))
+                                g.DrawString(y, myFont, Brushes.Black, Me.Width - 20, Me.YPixel(y))
                             End If
                         End If
                     Next y
@@ -1062,31 +1061,31 @@ Public Class DrawGraph
                         g.DrawLine(New Pen(Me.myColorScaleLine), Me.XPixel(Me.myDomain.XMin), Me.YPixel(y), Me.XPixel(Me.myDomain.XMax), Me.YPixel(y))
                         g.DrawLine(Pens.Black, Me.XPixel(0), Me.YPixel(y), Me.XPixel(0) + 1, Me.YPixel(y))
                         If Me.XPixel(0) > 0 And Me.XPixel(0) < Me.Width - 20 Then
-                            g.DrawString(y, f, Brushes.Black, Me.XPixel(0), Me.YPixel(y))
+                            g.DrawString(y, myFont, Brushes.Black, Me.XPixel(0), Me.YPixel(y))
                         ElseIf Me.XPixel(0) <= 0 Then
-                            g.DrawString(y, f, Brushes.Black, 0, Me.YPixel(y))
+                            g.DrawString(y, myFont, Brushes.Black, 0, Me.YPixel(y))
                         Else
-                            g.DrawString(y, f, Brushes.Black, Me.Width - 20, Me.YPixel(y))
+                            g.DrawString(y, myFont, Brushes.Black, Me.Width - 20, Me.YPixel(y))
                         End If
                         y = 2 * y : y = Format(y, "0.00000000e00")
                         g.DrawLine(New Pen(Me.myColorScaleLine), Me.XPixel(Me.myDomain.XMin), Me.YPixel(y), Me.XPixel(Me.myDomain.XMax), Me.YPixel(y))
                         g.DrawLine(Pens.Black, Me.XPixel(0), Me.YPixel(y), Me.XPixel(0) + 1, Me.YPixel(y))
                         If Me.XPixel(0) > 0 And Me.XPixel(0) < Me.Width - 20 Then
-                            g.DrawString(y, f, Brushes.Black, Me.XPixel(0), Me.YPixel(y))
+                            g.DrawString(y, myFont, Brushes.Black, Me.XPixel(0), Me.YPixel(y))
                         ElseIf Me.XPixel(0) <= 0 Then
-                            g.DrawString(y, f, Brushes.Black, 0, Me.YPixel(y))
+                            g.DrawString(y, myFont, Brushes.Black, 0, Me.YPixel(y))
                         Else
-                            g.DrawString(y, f, Brushes.Black, Me.Width - 20, Me.YPixel(y))
+                            g.DrawString(y, myFont, Brushes.Black, Me.Width - 20, Me.YPixel(y))
                         End If
                         y = 2.5 * y : y = Format(y, "0.00000000e00")
                         g.DrawLine(New Pen(Me.myColorScaleLine), Me.XPixel(Me.myDomain.XMin), Me.YPixel(y), Me.XPixel(Me.myDomain.XMax), Me.YPixel(y))
                         g.DrawLine(Pens.Black, Me.XPixel(0), Me.YPixel(y), Me.XPixel(0) + 1, Me.YPixel(y))
                         If Me.XPixel(0) > 0 And Me.XPixel(0) < Me.Width - 20 Then
-                            g.DrawString(y, f, Brushes.Black, Me.XPixel(0), Me.YPixel(y))
+                            g.DrawString(y, myFont, Brushes.Black, Me.XPixel(0), Me.YPixel(y))
                         ElseIf Me.XPixel(0) <= 0 Then
-                            g.DrawString(y, f, Brushes.Black, 0, Me.YPixel(y))
+                            g.DrawString(y, myFont, Brushes.Black, 0, Me.YPixel(y))
                         Else
-                            g.DrawString(y, f, Brushes.Black, Me.Width - 20, Me.YPixel(y))
+                            g.DrawString(y, myFont, Brushes.Black, Me.Width - 20, Me.YPixel(y))
                         End If
                         y = 2 * y : y = Format(y, "0.00000000e00")
                     Loop Until (y / 2) >= Me.myDomain.YMax
@@ -1097,32 +1096,32 @@ Public Class DrawGraph
                         g.DrawLine(New Pen(Me.myColorScaleLine), Me.XPixel(Me.myDomain.XMin), Me.YPixel(y), Me.XPixel(Me.myDomain.XMax), Me.YPixel(y))
                         g.DrawLine(Pens.Black, Me.XPixel(0), Me.YPixel(y), Me.XPixel(0) + 1, Me.YPixel(y))
                         If Me.XPixel(0) > 0 And Me.XPixel(0) < Me.Width - 20 Then
-                            g.DrawString(y, f, Brushes.Black, Me.XPixel(0), Me.YPixel(y))
+                            g.DrawString(y, myFont, Brushes.Black, Me.XPixel(0), Me.YPixel(y))
                         ElseIf Me.XPixel(0) <= 0 Then
-                            g.DrawString(y, f, Brushes.Black, 0, Me.YPixel(y))
+                            g.DrawString(y, myFont, Brushes.Black, 0, Me.YPixel(y))
                         Else
-                            g.DrawString(y, f, Brushes.Black, Me.Width - 20, Me.YPixel(y))
+                            g.DrawString(y, myFont, Brushes.Black, Me.Width - 20, Me.YPixel(y))
                         End If
                         y = 2 * y : y = Format(y, "0.00000000e00")
                         g.DrawLine(New Pen(Me.myColorScaleLine), Me.XPixel(Me.myDomain.XMin), Me.YPixel(y), Me.XPixel(Me.myDomain.XMax), Me.YPixel(y))
                         g.DrawLine(Pens.Black, Me.XPixel(0), Me.YPixel(y), Me.XPixel(0) + 1, Me.YPixel(y))
                         If Me.XPixel(0) > 0 And Me.XPixel(0) < Me.Width - 20 Then
-                            g.DrawString(y, f, Brushes.Black, Me.XPixel(0), Me.YPixel(y))
+                            g.DrawString(y, myFont, Brushes.Black, Me.XPixel(0), Me.YPixel(y))
                         ElseIf Me.XPixel(0) <= 0 Then
-                            g.DrawString(y, f, Brushes.Black, 0, Me.YPixel(y))
+                            g.DrawString(y, myFont, Brushes.Black, 0, Me.YPixel(y))
                         Else
-                            g.DrawString(y, f, Brushes.Black, Me.Width - 20, Me.YPixel(y))
+                            g.DrawString(y, myFont, Brushes.Black, Me.Width - 20, Me.YPixel(y))
                         End If
                         y = 2.5 * y : y = Format(y, "0.00000000e00")
                         g.DrawLine(New Pen(Me.myColorScaleLine), Me.XPixel(Me.myDomain.XMin), Me.YPixel(y), Me.XPixel(Me.myDomain.XMax), _
                             Me.YPixel(y))
                         g.DrawLine(Pens.Black, Me.XPixel(0), Me.YPixel(y), Me.XPixel(0) + 1, Me.YPixel(y))
                         If Me.XPixel(0) > 0 And Me.XPixel(0) < Me.Width - 20 Then
-                            g.DrawString(y, f, Brushes.Black, Me.XPixel(0), Me.YPixel(y))
+                            g.DrawString(y, myFont, Brushes.Black, Me.XPixel(0), Me.YPixel(y))
                         ElseIf Me.XPixel(0) <= 0 Then
-                            g.DrawString(y, f, Brushes.Black, 0, Me.YPixel(y))
+                            g.DrawString(y, myFont, Brushes.Black, 0, Me.YPixel(y))
                         Else
-                            g.DrawString(y, f, Brushes.Black, Me.Width - 20, Me.YPixel(y))
+                            g.DrawString(y, myFont, Brushes.Black, Me.Width - 20, Me.YPixel(y))
                         End If
                         y = 2 * y : y = Format(y, "0.00000000e00")
                     Loop Until (y / 2) >= Me.myDomain.YMax

@@ -410,18 +410,18 @@ Partial Public Class GraphAnalyzer
                     DrawGraph1.DrawSingleLine(answer(IndexK), DrawGraph1.YPixelInverse(DrawGraph1.YPixel(f.CalcF(answer(IndexK))) - 1), answer(IndexK), DrawGraph1.YPixelInverse(DrawGraph1.YPixel(f.CalcF(answer(IndexK))) + 2), PenRed3)
                     ' The label sits 3 pixels right of and 12 pixels above the point. number shows
                     ' the 1-based index; otherwise the value itself is shown.
-                    DrawGraph1.DrawString(CStr(IndexK + 1), FontLabel, System.Drawing.Brushes.Red, CInt(DrawGraph1.XPixel(answer(IndexK)) + 3), CInt(DrawGraph1.YPixel(f.CalcF(answer(IndexK))) - 12))
+                    DrawGraph1.DrawString(CStr(IndexK + 1), FontLabel, System.Drawing.Brushes.Red, DrawGraph1.XPixel(answer(IndexK)) + 3, DrawGraph1.YPixel(f.CalcF(answer(IndexK))) - 12)
                 Else
                     DrawGraph1.DrawSingleLine(answer(IndexK), DrawGraph1.YPixelInverse(DrawGraph1.YPixel(0) - 1), answer(IndexK), DrawGraph1.YPixelInverse(DrawGraph1.YPixel(0) + 2), PenRed3)
-                    DrawGraph1.DrawString(CStr(IndexK + 1), FontLabel, System.Drawing.Brushes.Red, CInt(DrawGraph1.XPixel(answer(IndexK)) + 3), CInt(DrawGraph1.YPixel(0) - 12))
+                    DrawGraph1.DrawString(CStr(IndexK + 1), FontLabel, System.Drawing.Brushes.Red, DrawGraph1.XPixel(answer(IndexK)) + 3, DrawGraph1.YPixel(0) - 12)
                 End If
             Else
                 If onGraph Then
                     DrawGraph1.DrawSingleLine(answer(IndexK), DrawGraph1.YPixelInverse(DrawGraph1.YPixel(f.CalcF(answer(IndexK))) - 1), answer(IndexK), DrawGraph1.YPixelInverse(DrawGraph1.YPixel(f.CalcF(answer(IndexK))) + 2), PenRed3)
-                    DrawGraph1.DrawString(CStr(answer(IndexK)), FontLabel, System.Drawing.Brushes.Red, CInt(DrawGraph1.XPixel(answer(IndexK)) + 3), CInt(DrawGraph1.YPixel(f.CalcF(answer(IndexK))) - 12))
+                    DrawGraph1.DrawString(CStr(answer(IndexK)), FontLabel, System.Drawing.Brushes.Red, DrawGraph1.XPixel(answer(IndexK)) + 3, DrawGraph1.YPixel(f.CalcF(answer(IndexK))) - 12)
                 Else
                     DrawGraph1.DrawSingleLine(answer(IndexK), DrawGraph1.YPixelInverse(DrawGraph1.YPixel(0) - 1), answer(IndexK), DrawGraph1.YPixelInverse(DrawGraph1.YPixel(0) + 2), PenRed3)
-                    DrawGraph1.DrawString(CStr(answer(IndexK)), FontLabel, System.Drawing.Brushes.Red, CInt(DrawGraph1.XPixel(answer(IndexK)) + 3), CInt(DrawGraph1.YPixel(0) - 12))
+                    DrawGraph1.DrawString(CStr(answer(IndexK)), FontLabel, System.Drawing.Brushes.Red, DrawGraph1.XPixel(answer(IndexK)) + 3, DrawGraph1.YPixel(0) - 12)
                 End If
             End If
         Next
@@ -442,10 +442,10 @@ Partial Public Class GraphAnalyzer
         For IndexK = 0 To answer.Length - 1
             If number Then
                 DrawGraph1.DrawSingleLine(myFormulaParaX.CalcF(answer(IndexK)), DrawGraph1.YPixelInverse(DrawGraph1.YPixel(myFormulaParaY.CalcF(answer(IndexK))) - 1), myFormulaParaX.CalcF(answer(IndexK)), DrawGraph1.YPixelInverse(DrawGraph1.YPixel(myFormulaParaY.CalcF(answer(IndexK))) + 2), PenRed3)
-                DrawGraph1.DrawString(CStr(IndexK + 1), FontLabel, System.Drawing.Brushes.Red, CInt(DrawGraph1.XPixel(myFormulaParaX.CalcF(answer(IndexK))) + 3), CInt(DrawGraph1.YPixel(myFormulaParaY.CalcF(answer(IndexK))) - 12))
+                DrawGraph1.DrawString(CStr(IndexK + 1), FontLabel, System.Drawing.Brushes.Red, DrawGraph1.XPixel(myFormulaParaX.CalcF(answer(IndexK))) + 3, DrawGraph1.YPixel(myFormulaParaY.CalcF(answer(IndexK))) - 12)
             Else
                 DrawGraph1.DrawSingleLine(myFormulaParaX.CalcF(answer(IndexK)), DrawGraph1.YPixelInverse(DrawGraph1.YPixel(myFormulaParaY.CalcF(answer(IndexK))) - 1), myFormulaParaX.CalcF(answer(IndexK)), DrawGraph1.YPixelInverse(DrawGraph1.YPixel(myFormulaParaY.CalcF(answer(IndexK))) + 2), PenRed3)
-                DrawGraph1.DrawString(CStr(answer(IndexK)), FontLabel, System.Drawing.Brushes.Red, CInt(DrawGraph1.XPixel(myFormulaParaX.CalcF(answer(IndexK))) + 3), CInt(DrawGraph1.YPixel(myFormulaParaY.CalcF(answer(IndexK))) - 12))
+                DrawGraph1.DrawString(CStr(answer(IndexK)), FontLabel, System.Drawing.Brushes.Red, DrawGraph1.XPixel(myFormulaParaX.CalcF(answer(IndexK))) + 3, DrawGraph1.YPixel(myFormulaParaY.CalcF(answer(IndexK))) - 12)
             End If
         Next
         PenRed3.Dispose()
@@ -465,10 +465,10 @@ Partial Public Class GraphAnalyzer
         For IndexK = 0 To answer.Length - 1
             If number Then
                 DrawGraph1.DrawSingleLine(fx.CalcF(answer(IndexK)), DrawGraph1.YPixelInverse(DrawGraph1.YPixel(fy.CalcF(answer(IndexK))) - 1), fx.CalcF(answer(IndexK)), DrawGraph1.YPixelInverse(DrawGraph1.YPixel(fy.CalcF(answer(IndexK))) + 2), PenRed3)
-                DrawGraph1.DrawString(CStr(IndexK + 1), FontLabel, System.Drawing.Brushes.Red, CInt(DrawGraph1.XPixel(fx.CalcF(answer(IndexK))) + 3), CInt(DrawGraph1.YPixel(fy.CalcF(answer(IndexK))) - 12))
+                DrawGraph1.DrawString(CStr(IndexK + 1), FontLabel, System.Drawing.Brushes.Red, DrawGraph1.XPixel(fx.CalcF(answer(IndexK))) + 3, DrawGraph1.YPixel(fy.CalcF(answer(IndexK))) - 12)
             Else
                 DrawGraph1.DrawSingleLine(fx.CalcF(answer(IndexK)), DrawGraph1.YPixelInverse(DrawGraph1.YPixel(fy.CalcF(answer(IndexK))) - 1), fx.CalcF(answer(IndexK)), DrawGraph1.YPixelInverse(DrawGraph1.YPixel(fy.CalcF(answer(IndexK))) + 2), PenRed3)
-                DrawGraph1.DrawString(CStr(answer(IndexK)), FontLabel, System.Drawing.Brushes.Red, CInt(DrawGraph1.XPixel(fx.CalcF(answer(IndexK))) + 3), CInt(DrawGraph1.YPixel(fy.CalcF(answer(IndexK))) - 12))
+                DrawGraph1.DrawString(CStr(answer(IndexK)), FontLabel, System.Drawing.Brushes.Red, DrawGraph1.XPixel(fx.CalcF(answer(IndexK))) + 3, DrawGraph1.YPixel(fy.CalcF(answer(IndexK))) - 12)
             End If
         Next
         PenRed3.Dispose()

@@ -66,13 +66,13 @@ Public NotInheritable Class Solver
         End Set
     End Property
     ''' <summary>
-    ''' Root関数で，このISubとの積が，負の時に解を求める範囲とします．
+    ''' Root関数で，このRootStepとの積が，負の時に解を求める範囲とします．
     ''' なので，Rootで入力するStartPointとEndPointの差より，十分小さい必要がある．
     ''' </summary>
     ''' <value>0より大きいDoubleの値</value>
     ''' <returns>0より大きいDoubleの値</returns>
     ''' <remarks>
-    ''' 実際に解かれる範囲は，IStep .. 2*IStep までとなり，かなりの誤差を持つ．
+    ''' 実際に解かれる範囲は，RootStep .. 2*RootStep までとなり，かなりの誤差を持つ．
     ''' </remarks>
     Public Property RootStep() As Double
         Get
@@ -93,9 +93,9 @@ Public NotInheritable Class Solver
     ''' <returns>0より大きい値</returns>
     ''' <remarks>
     ''' 再帰的に何度も同じ計算を繰り返します．
-    ''' 残差がISolveEpsilon 以下になったら止まります．
+    ''' 残差がSolveEpsilon 以下になったら止まります．
     ''' また，収束しない場合，何度も繰り返します．
-    ''' このとき，ISolveMaxの回数以内で止まります．
+    ''' このとき，SolveMaxの回数以内で止まります．
     ''' デフォルトは 1e-9 です。
     ''' </remarks>
     Public Property SolveEpsilon() As Double
@@ -126,7 +126,7 @@ Public NotInheritable Class Solver
     ''' <returns>0より大きい整数</returns>
     ''' <remarks>
     ''' SolveEpsilonにて指定した誤差以下にならない場合，繰り返すことで微小値に収束することもあります．
-    ''' しかし，ISolveMax回繰り返しても収束しなかった場合，ErrorNumberが3のエラーを発生します．
+    ''' しかし，SolveMax回繰り返しても収束しなかった場合，ErrorNumberが3のエラーを発生します．
     ''' デフォルトは200です。
     ''' </remarks>
     Public Property SolveMax() As Double
@@ -484,14 +484,14 @@ Public NotInheritable Class Solver
         Dim ans As Double
 
         '導関数を求める．
-        Dim fff As FofX = f.Clone()
+        Dim fDiff As FofX = f.Clone()
         ' The derivative is built on a clone, so f keeps its own expression. Turning points are
         ' then the roots of that derivative.
-        fff.MakeF(f.PrimeFofX())
+        fDiff.MakeF(f.PrimeFofX())
 
         'ansXを求める．
         Try
-            ans = Me.Root(fff, startPoint, endPoint, direction)
+            ans = Me.Root(fDiff, startPoint, endPoint, direction)
         Catch ex As SolverException
             ' "No root" (23) becomes 50; any other error is passed on.
             If ex.ErrorNumber = 23 Then Return ThrowExceptionDouble(50)
@@ -574,10 +574,10 @@ Public NotInheritable Class Solver
     ByVal endPoint As Double, _
     ByVal direction As EnumDirection) As Double
 
-        Dim Bth As Boolean
+        Dim boolOld As Boolean
         Dim start As Double = startPoint
 
-        Bth = Me.myIsThrowException
+        boolOld = Me.myIsThrowException
         Me.myIsThrowException = True
 
         Do
@@ -590,11 +590,11 @@ Public NotInheritable Class Solver
                 ' A turning point counts as a maximum when f is lower one RootStep to its right.
                 ' The first one found in the scan direction is returned.
                 If f.CalcF(start) > f.CalcF(start + myRootStep) Then
-                    Me.myIsThrowException = Bth
+                    Me.myIsThrowException = boolOld
                     Return start
                 End If
             Catch ex As SolverException
-                Me.myIsThrowException = Bth
+                Me.myIsThrowException = boolOld
                 If ex.ErrorNumber = 50 Then Return ThrowExceptionDouble(52)
                 Return ThrowExceptionDouble(ex.ErrorNumber)
             End Try
@@ -678,10 +678,10 @@ Public NotInheritable Class Solver
     ByVal endPoint As Double, _
     ByVal direction As EnumDirection) As Double
 
-        Dim Bth As Boolean
+        Dim boolOld As Boolean
         Dim start As Double = startPoint
 
-        Bth = Me.myIsThrowException
+        boolOld = Me.myIsThrowException
         Me.myIsThrowException = True
 
         Do
@@ -693,11 +693,11 @@ Public NotInheritable Class Solver
                 End If
                 ' A turning point counts as a minimum when f is higher one RootStep to its right.
                 If f.CalcF(start) < f.CalcF(start + myRootStep) Then
-                    Me.myIsThrowException = Bth
+                    Me.myIsThrowException = boolOld
                     Return start
                 End If
             Catch ex As SolverException
-                Me.myIsThrowException = Bth
+                Me.myIsThrowException = boolOld
                 If ex.ErrorNumber = 50 Then Return ThrowExceptionDouble(54)
                 Return ThrowExceptionDouble(ex.ErrorNumber)
             End Try
@@ -841,21 +841,21 @@ Public NotInheritable Class Solver
         ' The clone is set to throw so that each failing evaluation reaches one of the empty Catch
         ' blocks below. That sample then adds nothing to the sum, and the caller's f keeps its own
         ' mode.
-        Dim fff As FofX = f.Clone()
-        fff.IsThrowException = True
+        Dim fClone As FofX = f.Clone()
+        fClone.IsThrowException = True
 
         Dim n As Integer = Me.IntegralMax
 
         Dim i As Integer
         Dim result As Double
         Try
-            result = fff.CalcF(xMin)
+            result = fClone.CalcF(xMin)
         Catch
         End Try
         ' Subtracting f(xMax) here cancels the extra 2*f(xMax) that the last loop pass adds at i =
         ' n, so xMax ends up with weight 1, as Simpson's rule requires.
         Try
-            result -= fff.CalcF(xMax)
+            result -= fClone.CalcF(xMax)
         Catch
         End Try
 
@@ -865,12 +865,12 @@ Public NotInheritable Class Solver
         For i = 1 To n
 
             Try
-                result += 4 * fff.CalcF(xMin + (xMax - xMin) / 2 / n * (i * 2 - 1))
+                result += 4 * fClone.CalcF(xMin + (xMax - xMin) / 2 / n * (i * 2 - 1))
             Catch
             End Try
 
             Try
-                result += 2 * fff.CalcF(xMin + (xMax - xMin) / n * i)
+                result += 2 * fClone.CalcF(xMin + (xMax - xMin) / n * i)
             Catch
             End Try
 

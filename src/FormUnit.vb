@@ -70,11 +70,11 @@ Public Class FormUnit
     ''' </summary>
     Private Sub CalcLength(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox1.SelectedIndexChanged, ComboBox2.SelectedIndexChanged, ComboBox3.SelectedIndexChanged, ComboBox4.SelectedIndexChanged, TextBox1.TextChanged
         ' A new Unit is made on every event, and nothing is kept between calls in this form.
-        Dim angeru As New Unit
+        Dim myUnit As New Unit
         Dim src As String = ""
         Dim dest As String = ""
         Dim from As Unit.UnitLength
-        Dim toadd As Unit.UnitLength
+        Dim toUnit As Unit.UnitLength
         Dim srcp As Unit.Prefix
         Dim destp As Unit.Prefix
         Dim srcval As Double
@@ -168,30 +168,30 @@ Public Class FormUnit
         End Select
 
         Select Case ComboBox4.SelectedIndex
-            Case 0 : toadd = Unit.UnitLength.Meter : dest &= "m"
-            Case 1 : toadd = Unit.UnitLength.Angstrom : dest &= "オングストローム"
-            Case 2 : toadd = Unit.UnitLength.AstronomicalUnit : dest &= "天文単位"
-            Case 3 : toadd = Unit.UnitLength.Parsec : dest &= "パーセク"
-            Case 4 : toadd = Unit.UnitLength.LightYear : dest &= "光年"
-            Case 5 : toadd = Unit.UnitLength.Shaku : dest &= "尺"
-            Case 6 : toadd = Unit.UnitLength.Sun : dest &= "寸"
-            Case 7 : toadd = Unit.UnitLength.Bu : dest &= "分"
-            Case 8 : toadd = Unit.UnitLength.Ken : dest &= "間"
-            Case 9 : toadd = Unit.UnitLength.Ri : dest &= "里"
-            Case 10 : toadd = Unit.UnitLength.Chou : dest &= "町"
-            Case 11 : toadd = Unit.UnitLength.Hiro : dest &= "尋"
-            Case 12 : toadd = Unit.UnitLength.Kairi : dest &= "海里"
-            Case 13 : toadd = Unit.UnitLength.Yard : dest &= "ヤード"
-            Case 14 : toadd = Unit.UnitLength.Foot : dest &= "フート(フィート)"
-            Case 15 : toadd = Unit.UnitLength.Inch : dest &= "インチ"
-            Case 16 : toadd = Unit.UnitLength.Chain : dest &= "チェーン"
-            Case 17 : toadd = Unit.UnitLength.Mile : dest &= "マイル"
+            Case 0 : toUnit = Unit.UnitLength.Meter : dest &= "m"
+            Case 1 : toUnit = Unit.UnitLength.Angstrom : dest &= "オングストローム"
+            Case 2 : toUnit = Unit.UnitLength.AstronomicalUnit : dest &= "天文単位"
+            Case 3 : toUnit = Unit.UnitLength.Parsec : dest &= "パーセク"
+            Case 4 : toUnit = Unit.UnitLength.LightYear : dest &= "光年"
+            Case 5 : toUnit = Unit.UnitLength.Shaku : dest &= "尺"
+            Case 6 : toUnit = Unit.UnitLength.Sun : dest &= "寸"
+            Case 7 : toUnit = Unit.UnitLength.Bu : dest &= "分"
+            Case 8 : toUnit = Unit.UnitLength.Ken : dest &= "間"
+            Case 9 : toUnit = Unit.UnitLength.Ri : dest &= "里"
+            Case 10 : toUnit = Unit.UnitLength.Chou : dest &= "町"
+            Case 11 : toUnit = Unit.UnitLength.Hiro : dest &= "尋"
+            Case 12 : toUnit = Unit.UnitLength.Kairi : dest &= "海里"
+            Case 13 : toUnit = Unit.UnitLength.Yard : dest &= "ヤード"
+            Case 14 : toUnit = Unit.UnitLength.Foot : dest &= "フート(フィート)"
+            Case 15 : toUnit = Unit.UnitLength.Inch : dest &= "インチ"
+            Case 16 : toUnit = Unit.UnitLength.Chain : dest &= "チェーン"
+            Case 17 : toUnit = Unit.UnitLength.Mile : dest &= "マイル"
         End Select
 
         ' Length, area, volume and mass pass the prefixes as separate arguments. Temperature and
-        ' time pass none. Speed and acceleration carry the prefix inside the from and toadd
+        ' time pass none. Speed and acceleration carry the prefix inside the from and toUnit
         ' values.
-        destval = angeru.Convert(from, srcp, toadd, destp, srcval)
+        destval = myUnit.Convert(from, srcp, toUnit, destp, srcval)
         ' Builds "<value> <prefix><unit> = <result> <prefix><unit>". For example, an input of 2.5
         ' with k and メートル on the source side starts the line "2.5 km = ".
         src &= " = " & destval
@@ -205,11 +205,11 @@ Public Class FormUnit
     ''' Unit.UnitArea.Bu, separate from the length Bu.
     ''' </summary>
     Private Sub CalcArea(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox5.SelectedIndexChanged, ComboBox6.SelectedIndexChanged, ComboBox7.SelectedIndexChanged, ComboBox8.SelectedIndexChanged, TextBox2.TextChanged
-        Dim angeru As New Unit
+        Dim myUnit As New Unit
         Dim src As String = ""
         Dim dest As String = ""
         Dim from As Unit.UnitArea
-        Dim toadd As Unit.UnitArea
+        Dim toUnit As Unit.UnitArea
         Dim srcp As Unit.Prefix
         Dim destp As Unit.Prefix
         Dim srcval As Double
@@ -291,22 +291,22 @@ Public Class FormUnit
         End Select
 
         Select Case ComboBox8.SelectedIndex
-            Case 0 : toadd = Unit.UnitArea.SqureMeter : dest &= "m^2"
-            Case 1 : toadd = Unit.UnitArea.Barn : dest &= "バーン"
-            Case 2 : toadd = Unit.UnitArea.Are : dest &= "アール"
-            Case 3 : toadd = Unit.UnitArea.Hectare : dest &= "ヘクタール"
-            Case 4 : toadd = Unit.UnitArea.Bu : dest &= "分"
-            Case 5 : toadd = Unit.UnitArea.Tsubo : dest &= "坪"
-            Case 6 : toadd = Unit.UnitArea.Se : dest &= "畝"
-            Case 7 : toadd = Unit.UnitArea.Tan : dest &= "段(反)"
-            Case 8 : toadd = Unit.UnitArea.Chou : dest &= "町"
-            Case 9 : toadd = Unit.UnitArea.SqureFoot : dest &= "foot^2"
-            Case 10 : toadd = Unit.UnitArea.SqureInch : dest &= "inch^2"
-            Case 11 : toadd = Unit.UnitArea.SqureMile : dest &= "mile^2"
-            Case 12 : toadd = Unit.UnitArea.Acre : dest &= "エーカー"
+            Case 0 : toUnit = Unit.UnitArea.SqureMeter : dest &= "m^2"
+            Case 1 : toUnit = Unit.UnitArea.Barn : dest &= "バーン"
+            Case 2 : toUnit = Unit.UnitArea.Are : dest &= "アール"
+            Case 3 : toUnit = Unit.UnitArea.Hectare : dest &= "ヘクタール"
+            Case 4 : toUnit = Unit.UnitArea.Bu : dest &= "分"
+            Case 5 : toUnit = Unit.UnitArea.Tsubo : dest &= "坪"
+            Case 6 : toUnit = Unit.UnitArea.Se : dest &= "畝"
+            Case 7 : toUnit = Unit.UnitArea.Tan : dest &= "段(反)"
+            Case 8 : toUnit = Unit.UnitArea.Chou : dest &= "町"
+            Case 9 : toUnit = Unit.UnitArea.SqureFoot : dest &= "foot^2"
+            Case 10 : toUnit = Unit.UnitArea.SqureInch : dest &= "inch^2"
+            Case 11 : toUnit = Unit.UnitArea.SqureMile : dest &= "mile^2"
+            Case 12 : toUnit = Unit.UnitArea.Acre : dest &= "エーカー"
         End Select
 
-        destval = angeru.Convert(from, srcp, toadd, destp, srcval)
+        destval = myUnit.Convert(from, srcp, toUnit, destp, srcval)
         src &= " = " & destval
         src &= " " & dest
         Label7.Text = src
@@ -317,11 +317,11 @@ Public Class FormUnit
     ''' 13), and the Case numbers must follow their designer order.
     ''' </summary>
     Private Sub CalcVolume(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox9.SelectedIndexChanged, ComboBox10.SelectedIndexChanged, ComboBox11.SelectedIndexChanged, ComboBox12.SelectedIndexChanged, TextBox3.TextChanged
-        Dim angeru As New Unit
+        Dim myUnit As New Unit
         Dim src As String = ""
         Dim dest As String = ""
         Dim from As Unit.UnitVolume
-        Dim toadd As Unit.UnitVolume
+        Dim toUnit As Unit.UnitVolume
         Dim srcp As Unit.Prefix
         Dim destp As Unit.Prefix
         Dim srcval As Double
@@ -402,23 +402,23 @@ Public Class FormUnit
         End Select
 
         Select Case ComboBox12.SelectedIndex
-            Case 0 : toadd = Unit.UnitVolume.CubeMeter : dest &= "m^3"
-            Case 1 : toadd = Unit.UnitVolume.Litre : dest &= "リットル"
-            Case 2 : toadd = Unit.UnitVolume.Shou : dest &= "升"
-            Case 3 : toadd = Unit.UnitVolume.Gou : dest &= "合"
-            Case 4 : toadd = Unit.UnitVolume.VolumeTo : dest &= "斗"
-            Case 5 : toadd = Unit.UnitVolume.Koku : dest &= "石"
-            Case 6 : toadd = Unit.UnitVolume.Pint : dest &= "パイント"
-            Case 7 : toadd = Unit.UnitVolume.Quart : dest &= "クォート"
-            Case 8 : toadd = Unit.UnitVolume.GallonEng : dest &= "ガロン(英)"
-            Case 9 : toadd = Unit.UnitVolume.GallonAm : dest &= "ガロン(米)"
-            Case 10 : toadd = Unit.UnitVolume.BushelEng : dest &= "ブッシェル(英)"
-            Case 11 : toadd = Unit.UnitVolume.BushelAm : dest &= "ブッシェル(米)"
-            Case 12 : toadd = Unit.UnitVolume.Barrel : dest &= "バレル"
-            Case 13 : toadd = Unit.UnitVolume.GrossTon : dest &= "容積トン"
+            Case 0 : toUnit = Unit.UnitVolume.CubeMeter : dest &= "m^3"
+            Case 1 : toUnit = Unit.UnitVolume.Litre : dest &= "リットル"
+            Case 2 : toUnit = Unit.UnitVolume.Shou : dest &= "升"
+            Case 3 : toUnit = Unit.UnitVolume.Gou : dest &= "合"
+            Case 4 : toUnit = Unit.UnitVolume.VolumeTo : dest &= "斗"
+            Case 5 : toUnit = Unit.UnitVolume.Koku : dest &= "石"
+            Case 6 : toUnit = Unit.UnitVolume.Pint : dest &= "パイント"
+            Case 7 : toUnit = Unit.UnitVolume.Quart : dest &= "クォート"
+            Case 8 : toUnit = Unit.UnitVolume.GallonEng : dest &= "ガロン(英)"
+            Case 9 : toUnit = Unit.UnitVolume.GallonAm : dest &= "ガロン(米)"
+            Case 10 : toUnit = Unit.UnitVolume.BushelEng : dest &= "ブッシェル(英)"
+            Case 11 : toUnit = Unit.UnitVolume.BushelAm : dest &= "ブッシェル(米)"
+            Case 12 : toUnit = Unit.UnitVolume.Barrel : dest &= "バレル"
+            Case 13 : toUnit = Unit.UnitVolume.GrossTon : dest &= "容積トン"
         End Select
 
-        destval = angeru.Convert(from, srcp, toadd, destp, srcval)
+        destval = myUnit.Convert(from, srcp, toUnit, destp, srcval)
         src &= " = " & destval
         src &= " " & dest
         Label11.Text = src
@@ -429,11 +429,11 @@ Public Class FormUnit
     ''' with index 0 shows as "kg". The unit lists have 11 entries (0 to 10).
     ''' </summary>
     Private Sub CalcMass(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox13.SelectedIndexChanged, ComboBox14.SelectedIndexChanged, ComboBox15.SelectedIndexChanged, ComboBox16.SelectedIndexChanged, TextBox4.TextChanged
-        Dim angeru As New Unit
+        Dim myUnit As New Unit
         Dim src As String = ""
         Dim dest As String = ""
         Dim from As Unit.UnitMass
-        Dim toadd As Unit.UnitMass
+        Dim toUnit As Unit.UnitMass
         Dim srcp As Unit.Prefix
         Dim destp As Unit.Prefix
         Dim srcval As Double
@@ -511,20 +511,20 @@ Public Class FormUnit
         End Select
 
         Select Case ComboBox16.SelectedIndex
-            Case 0 : toadd = Unit.UnitMass.Gram : dest &= "g"
-            Case 1 : toadd = Unit.UnitMass.AtomicMass : dest &= "原子質量単位"
-            Case 2 : toadd = Unit.UnitMass.Ton : dest &= "トン"
-            Case 3 : toadd = Unit.UnitMass.Kan : dest &= "貫"
-            Case 4 : toadd = Unit.UnitMass.Monme : dest &= "匁"
-            Case 5 : toadd = Unit.UnitMass.Pound : dest &= "ポンド"
-            Case 6 : toadd = Unit.UnitMass.Ounce : dest &= "オンス"
-            Case 7 : toadd = Unit.UnitMass.TonEng : dest &= "トン(英)"
-            Case 8 : toadd = Unit.UnitMass.TonAm : dest &= "トン(米)"
-            Case 9 : toadd = Unit.UnitMass.Kin : dest &= "斤"
-            Case 10 : toadd = Unit.UnitMass.Karat : dest &= "カラット"
+            Case 0 : toUnit = Unit.UnitMass.Gram : dest &= "g"
+            Case 1 : toUnit = Unit.UnitMass.AtomicMass : dest &= "原子質量単位"
+            Case 2 : toUnit = Unit.UnitMass.Ton : dest &= "トン"
+            Case 3 : toUnit = Unit.UnitMass.Kan : dest &= "貫"
+            Case 4 : toUnit = Unit.UnitMass.Monme : dest &= "匁"
+            Case 5 : toUnit = Unit.UnitMass.Pound : dest &= "ポンド"
+            Case 6 : toUnit = Unit.UnitMass.Ounce : dest &= "オンス"
+            Case 7 : toUnit = Unit.UnitMass.TonEng : dest &= "トン(英)"
+            Case 8 : toUnit = Unit.UnitMass.TonAm : dest &= "トン(米)"
+            Case 9 : toUnit = Unit.UnitMass.Kin : dest &= "斤"
+            Case 10 : toUnit = Unit.UnitMass.Karat : dest &= "カラット"
         End Select
 
-        destval = angeru.Convert(from, srcp, toadd, destp, srcval)
+        destval = myUnit.Convert(from, srcp, toUnit, destp, srcval)
         src &= " = " & destval
         src &= " " & dest
         Label15.Text = src
@@ -535,11 +535,11 @@ Public Class FormUnit
     ''' overload is used. Both lists have 4 entries (0 to 3).
     ''' </summary>
     Private Sub CalcTemp(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox17.SelectedIndexChanged, ComboBox18.SelectedIndexChanged, TextBox5.TextChanged
-        Dim angeru As New Unit
+        Dim myUnit As New Unit
         Dim src As String = ""
         Dim dest As String = ""
         Dim from As Unit.UnitTemperature
-        Dim toadd As Unit.UnitTemperature
+        Dim toUnit As Unit.UnitTemperature
         Dim srcval As Double
         Dim destval As Double
 
@@ -561,13 +561,13 @@ Public Class FormUnit
 
         ' dest is still empty here, so &= gives the same result as =.
         Select Case ComboBox18.SelectedIndex
-            Case 0 : toadd = Unit.UnitTemperature.K : dest &= "K"
-            Case 1 : toadd = Unit.UnitTemperature.C : dest &= "C"
-            Case 2 : toadd = Unit.UnitTemperature.F : dest &= "F"
-            Case 3 : toadd = Unit.UnitTemperature.R : dest &= "R"
+            Case 0 : toUnit = Unit.UnitTemperature.K : dest &= "K"
+            Case 1 : toUnit = Unit.UnitTemperature.C : dest &= "C"
+            Case 2 : toUnit = Unit.UnitTemperature.F : dest &= "F"
+            Case 3 : toUnit = Unit.UnitTemperature.R : dest &= "R"
         End Select
 
-        destval = angeru.Convert(from, toadd, srcval)
+        destval = myUnit.Convert(from, toUnit, srcval)
         src &= " = " & destval
         src &= " " & dest
         Label19.Text = src
@@ -578,11 +578,11 @@ Public Class FormUnit
     ''' separate list entries instead. Both lists have 7 entries (0 to 6).
     ''' </summary>
     Private Sub CalcTime(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox19.SelectedIndexChanged, ComboBox20.SelectedIndexChanged, TextBox6.TextChanged
-        Dim angeru As New Unit
+        Dim myUnit As New Unit
         Dim src As String = ""
         Dim dest As String = ""
         Dim from As Unit.UnitTime
-        Dim toadd As Unit.UnitTime
+        Dim toUnit As Unit.UnitTime
         Dim srcval As Double
         Dim destval As Double
 
@@ -606,16 +606,16 @@ Public Class FormUnit
         End Select
 
         Select Case ComboBox20.SelectedIndex
-            Case 0 : toadd = Unit.UnitTime.Year : dest &= "年"
-            Case 1 : toadd = Unit.UnitTime.Day : dest &= "日"
-            Case 2 : toadd = Unit.UnitTime.Hour : dest &= "時"
-            Case 3 : toadd = Unit.UnitTime.Minute : dest &= "分"
-            Case 4 : toadd = Unit.UnitTime.Second : dest &= "秒"
-            Case 5 : toadd = Unit.UnitTime.MilliSecond : dest &= "ミリ秒"
-            Case 6 : toadd = Unit.UnitTime.MicroSecond : dest &= "マイクロ秒"
+            Case 0 : toUnit = Unit.UnitTime.Year : dest &= "年"
+            Case 1 : toUnit = Unit.UnitTime.Day : dest &= "日"
+            Case 2 : toUnit = Unit.UnitTime.Hour : dest &= "時"
+            Case 3 : toUnit = Unit.UnitTime.Minute : dest &= "分"
+            Case 4 : toUnit = Unit.UnitTime.Second : dest &= "秒"
+            Case 5 : toUnit = Unit.UnitTime.MilliSecond : dest &= "ミリ秒"
+            Case 6 : toUnit = Unit.UnitTime.MicroSecond : dest &= "マイクロ秒"
         End Select
 
-        destval = angeru.Convert(from, toadd, srcval)
+        destval = myUnit.Convert(from, toUnit, srcval)
         src &= " = " & destval
         src &= " " & dest
         Label23.Text = src
@@ -627,11 +627,11 @@ Public Class FormUnit
     ''' order. Changing any of the six recomputes the whole line.
     ''' </summary>
     Private Sub CalcVelocity(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox21.SelectedIndexChanged, ComboBox22.SelectedIndexChanged, ComboBox23.SelectedIndexChanged, ComboBox24.SelectedIndexChanged, ComboBox25.SelectedIndexChanged, ComboBox26.SelectedIndexChanged, TextBox7.TextChanged
-        Dim angeru As New Unit
+        Dim myUnit As New Unit
         Dim src As String = ""
         Dim dest As String = ""
         Dim from As Unit.UnitVelocity
-        Dim toadd As Unit.UnitVelocity
+        Dim toUnit As Unit.UnitVelocity
         Dim srcval As Double
         Dim destval As Double
 
@@ -644,7 +644,7 @@ Public Class FormUnit
 
         src = srcval & " "
 
-        ' The Prefix, Length and Time fields are set on from and toadd without New. This depends
+        ' The Prefix, Length and Time fields are set on from and toUnit without New. This depends
         ' on Unit.UnitVelocity being a value type. If it were a class, from would be Nothing and
         ' the first field assignment would throw NullReferenceException. A combo with no selection
         ' leaves its field at the default zero value.
@@ -710,66 +710,66 @@ Public Class FormUnit
         End Select
 
         Select Case ComboBox24.SelectedIndex
-            Case 0 : toadd.Prefix = Unit.Prefix.Yotta : dest = "Y"
-            Case 1 : toadd.Prefix = Unit.Prefix.Zetta : dest = "Z"
-            Case 2 : toadd.Prefix = Unit.Prefix.Exa : dest = "E"
-            Case 3 : toadd.Prefix = Unit.Prefix.Peta : dest = "P"
-            Case 4 : toadd.Prefix = Unit.Prefix.Tera : dest = "T"
-            Case 5 : toadd.Prefix = Unit.Prefix.Giga : dest = "G"
-            Case 6 : toadd.Prefix = Unit.Prefix.Mega : dest = "M"
-            Case 7 : toadd.Prefix = Unit.Prefix.Kilo : dest = "k"
-            Case 8 : toadd.Prefix = Unit.Prefix.Hecto : dest = "h"
-            Case 9 : toadd.Prefix = Unit.Prefix.Deca : dest = "da"
-            Case 10 : toadd.Prefix = Unit.Prefix.One : dest = ""
-            Case 11 : toadd.Prefix = Unit.Prefix.Deci : dest = "d"
-            Case 12 : toadd.Prefix = Unit.Prefix.Centi : dest = "c"
-            Case 13 : toadd.Prefix = Unit.Prefix.Milli : dest = "m"
-            Case 14 : toadd.Prefix = Unit.Prefix.Micro : dest = "μ"
-            Case 15 : toadd.Prefix = Unit.Prefix.Nano : dest = "n"
-            Case 16 : toadd.Prefix = Unit.Prefix.Pico : dest = "p"
-            Case 17 : toadd.Prefix = Unit.Prefix.Femto : dest = "f"
-            Case 18 : toadd.Prefix = Unit.Prefix.Atto : dest = "a"
-            Case 19 : toadd.Prefix = Unit.Prefix.Zepto : dest = "z"
-            Case 20 : toadd.Prefix = Unit.Prefix.Yocto : dest = "y"
+            Case 0 : toUnit.Prefix = Unit.Prefix.Yotta : dest = "Y"
+            Case 1 : toUnit.Prefix = Unit.Prefix.Zetta : dest = "Z"
+            Case 2 : toUnit.Prefix = Unit.Prefix.Exa : dest = "E"
+            Case 3 : toUnit.Prefix = Unit.Prefix.Peta : dest = "P"
+            Case 4 : toUnit.Prefix = Unit.Prefix.Tera : dest = "T"
+            Case 5 : toUnit.Prefix = Unit.Prefix.Giga : dest = "G"
+            Case 6 : toUnit.Prefix = Unit.Prefix.Mega : dest = "M"
+            Case 7 : toUnit.Prefix = Unit.Prefix.Kilo : dest = "k"
+            Case 8 : toUnit.Prefix = Unit.Prefix.Hecto : dest = "h"
+            Case 9 : toUnit.Prefix = Unit.Prefix.Deca : dest = "da"
+            Case 10 : toUnit.Prefix = Unit.Prefix.One : dest = ""
+            Case 11 : toUnit.Prefix = Unit.Prefix.Deci : dest = "d"
+            Case 12 : toUnit.Prefix = Unit.Prefix.Centi : dest = "c"
+            Case 13 : toUnit.Prefix = Unit.Prefix.Milli : dest = "m"
+            Case 14 : toUnit.Prefix = Unit.Prefix.Micro : dest = "μ"
+            Case 15 : toUnit.Prefix = Unit.Prefix.Nano : dest = "n"
+            Case 16 : toUnit.Prefix = Unit.Prefix.Pico : dest = "p"
+            Case 17 : toUnit.Prefix = Unit.Prefix.Femto : dest = "f"
+            Case 18 : toUnit.Prefix = Unit.Prefix.Atto : dest = "a"
+            Case 19 : toUnit.Prefix = Unit.Prefix.Zepto : dest = "z"
+            Case 20 : toUnit.Prefix = Unit.Prefix.Yocto : dest = "y"
         End Select
 
         Select Case ComboBox25.SelectedIndex
-            Case 0 : toadd.Length = Unit.UnitLength.Meter : dest &= "m"
-            Case 1 : toadd.Length = Unit.UnitLength.Angstrom : dest &= "オングストローム"
-            Case 2 : toadd.Length = Unit.UnitLength.AstronomicalUnit : dest &= "天文単位"
-            Case 3 : toadd.Length = Unit.UnitLength.Parsec : dest &= "パーセク"
-            Case 4 : toadd.Length = Unit.UnitLength.LightYear : dest &= "光年"
-            Case 5 : toadd.Length = Unit.UnitLength.Shaku : dest &= "尺"
-            Case 6 : toadd.Length = Unit.UnitLength.Sun : dest &= "寸"
-            Case 7 : toadd.Length = Unit.UnitLength.Bu : dest &= "分"
-            Case 8 : toadd.Length = Unit.UnitLength.Ken : dest &= "間"
-            Case 9 : toadd.Length = Unit.UnitLength.Ri : dest &= "里"
-            Case 10 : toadd.Length = Unit.UnitLength.Chou : dest &= "町"
-            Case 11 : toadd.Length = Unit.UnitLength.Hiro : dest &= "尋"
-            Case 12 : toadd.Length = Unit.UnitLength.Kairi : dest &= "海里"
-            Case 13 : toadd.Length = Unit.UnitLength.Yard : dest &= "ヤード"
-            Case 14 : toadd.Length = Unit.UnitLength.Foot : dest &= "フート(フィート)"
-            Case 15 : toadd.Length = Unit.UnitLength.Inch : dest &= "インチ"
-            Case 16 : toadd.Length = Unit.UnitLength.Chain : dest &= "チェーン"
-            Case 17 : toadd.Length = Unit.UnitLength.Mile : dest &= "マイル"
+            Case 0 : toUnit.Length = Unit.UnitLength.Meter : dest &= "m"
+            Case 1 : toUnit.Length = Unit.UnitLength.Angstrom : dest &= "オングストローム"
+            Case 2 : toUnit.Length = Unit.UnitLength.AstronomicalUnit : dest &= "天文単位"
+            Case 3 : toUnit.Length = Unit.UnitLength.Parsec : dest &= "パーセク"
+            Case 4 : toUnit.Length = Unit.UnitLength.LightYear : dest &= "光年"
+            Case 5 : toUnit.Length = Unit.UnitLength.Shaku : dest &= "尺"
+            Case 6 : toUnit.Length = Unit.UnitLength.Sun : dest &= "寸"
+            Case 7 : toUnit.Length = Unit.UnitLength.Bu : dest &= "分"
+            Case 8 : toUnit.Length = Unit.UnitLength.Ken : dest &= "間"
+            Case 9 : toUnit.Length = Unit.UnitLength.Ri : dest &= "里"
+            Case 10 : toUnit.Length = Unit.UnitLength.Chou : dest &= "町"
+            Case 11 : toUnit.Length = Unit.UnitLength.Hiro : dest &= "尋"
+            Case 12 : toUnit.Length = Unit.UnitLength.Kairi : dest &= "海里"
+            Case 13 : toUnit.Length = Unit.UnitLength.Yard : dest &= "ヤード"
+            Case 14 : toUnit.Length = Unit.UnitLength.Foot : dest &= "フート(フィート)"
+            Case 15 : toUnit.Length = Unit.UnitLength.Inch : dest &= "インチ"
+            Case 16 : toUnit.Length = Unit.UnitLength.Chain : dest &= "チェーン"
+            Case 17 : toUnit.Length = Unit.UnitLength.Mile : dest &= "マイル"
         End Select
 
         ' Keeps the destination text in the same length-over-time shape as the source.
         dest &= " / "
 
         Select Case ComboBox26.SelectedIndex
-            Case 0 : toadd.Time = Unit.UnitTime.Year : dest &= "年"
-            Case 1 : toadd.Time = Unit.UnitTime.Day : dest &= "日"
-            Case 2 : toadd.Time = Unit.UnitTime.Hour : dest &= "時"
-            Case 3 : toadd.Time = Unit.UnitTime.Minute : dest &= "分"
-            Case 4 : toadd.Time = Unit.UnitTime.Second : dest &= "秒"
-            Case 5 : toadd.Time = Unit.UnitTime.MilliSecond : dest &= "ミリ秒"
-            Case 6 : toadd.Time = Unit.UnitTime.MicroSecond : dest &= "マイクロ秒"
+            Case 0 : toUnit.Time = Unit.UnitTime.Year : dest &= "年"
+            Case 1 : toUnit.Time = Unit.UnitTime.Day : dest &= "日"
+            Case 2 : toUnit.Time = Unit.UnitTime.Hour : dest &= "時"
+            Case 3 : toUnit.Time = Unit.UnitTime.Minute : dest &= "分"
+            Case 4 : toUnit.Time = Unit.UnitTime.Second : dest &= "秒"
+            Case 5 : toUnit.Time = Unit.UnitTime.MilliSecond : dest &= "ミリ秒"
+            Case 6 : toUnit.Time = Unit.UnitTime.MicroSecond : dest &= "マイクロ秒"
         End Select
 
         ' The two-argument overload takes the whole speed value, with its prefix, length and time
         ' together.
-        destval = angeru.Convert(from, toadd, srcval)
+        destval = myUnit.Convert(from, toUnit, srcval)
         src &= " = " & destval
         src &= " " & dest
         Label27.Text = src
@@ -781,11 +781,11 @@ Public Class FormUnit
     ''' value type.
     ''' </summary>
     Private Sub CalcAcceleration(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox27.SelectedIndexChanged, ComboBox28.SelectedIndexChanged, ComboBox29.SelectedIndexChanged, ComboBox30.SelectedIndexChanged, ComboBox31.SelectedIndexChanged, ComboBox32.SelectedIndexChanged, TextBox8.TextChanged
-        Dim angeru As New Unit
+        Dim myUnit As New Unit
         Dim src As String = ""
         Dim dest As String = ""
         Dim from As Unit.UnitAcceleration
-        Dim toadd As Unit.UnitAcceleration
+        Dim toUnit As Unit.UnitAcceleration
         Dim srcval As Double
         Dim destval As Double
 
@@ -860,64 +860,64 @@ Public Class FormUnit
         src &= "^2"
 
         Select Case ComboBox30.SelectedIndex
-            Case 0 : toadd.Prefix = Unit.Prefix.Yotta : dest = "Y"
-            Case 1 : toadd.Prefix = Unit.Prefix.Zetta : dest = "Z"
-            Case 2 : toadd.Prefix = Unit.Prefix.Exa : dest = "E"
-            Case 3 : toadd.Prefix = Unit.Prefix.Peta : dest = "P"
-            Case 4 : toadd.Prefix = Unit.Prefix.Tera : dest = "T"
-            Case 5 : toadd.Prefix = Unit.Prefix.Giga : dest = "G"
-            Case 6 : toadd.Prefix = Unit.Prefix.Mega : dest = "M"
-            Case 7 : toadd.Prefix = Unit.Prefix.Kilo : dest = "k"
-            Case 8 : toadd.Prefix = Unit.Prefix.Hecto : dest = "h"
-            Case 9 : toadd.Prefix = Unit.Prefix.Deca : dest = "da"
-            Case 10 : toadd.Prefix = Unit.Prefix.One : dest = ""
-            Case 11 : toadd.Prefix = Unit.Prefix.Deci : dest = "d"
-            Case 12 : toadd.Prefix = Unit.Prefix.Centi : dest = "c"
-            Case 13 : toadd.Prefix = Unit.Prefix.Milli : dest = "m"
-            Case 14 : toadd.Prefix = Unit.Prefix.Micro : dest = "μ"
-            Case 15 : toadd.Prefix = Unit.Prefix.Nano : dest = "n"
-            Case 16 : toadd.Prefix = Unit.Prefix.Pico : dest = "p"
-            Case 17 : toadd.Prefix = Unit.Prefix.Femto : dest = "f"
-            Case 18 : toadd.Prefix = Unit.Prefix.Atto : dest = "a"
-            Case 19 : toadd.Prefix = Unit.Prefix.Zepto : dest = "z"
-            Case 20 : toadd.Prefix = Unit.Prefix.Yocto : dest = "y"
+            Case 0 : toUnit.Prefix = Unit.Prefix.Yotta : dest = "Y"
+            Case 1 : toUnit.Prefix = Unit.Prefix.Zetta : dest = "Z"
+            Case 2 : toUnit.Prefix = Unit.Prefix.Exa : dest = "E"
+            Case 3 : toUnit.Prefix = Unit.Prefix.Peta : dest = "P"
+            Case 4 : toUnit.Prefix = Unit.Prefix.Tera : dest = "T"
+            Case 5 : toUnit.Prefix = Unit.Prefix.Giga : dest = "G"
+            Case 6 : toUnit.Prefix = Unit.Prefix.Mega : dest = "M"
+            Case 7 : toUnit.Prefix = Unit.Prefix.Kilo : dest = "k"
+            Case 8 : toUnit.Prefix = Unit.Prefix.Hecto : dest = "h"
+            Case 9 : toUnit.Prefix = Unit.Prefix.Deca : dest = "da"
+            Case 10 : toUnit.Prefix = Unit.Prefix.One : dest = ""
+            Case 11 : toUnit.Prefix = Unit.Prefix.Deci : dest = "d"
+            Case 12 : toUnit.Prefix = Unit.Prefix.Centi : dest = "c"
+            Case 13 : toUnit.Prefix = Unit.Prefix.Milli : dest = "m"
+            Case 14 : toUnit.Prefix = Unit.Prefix.Micro : dest = "μ"
+            Case 15 : toUnit.Prefix = Unit.Prefix.Nano : dest = "n"
+            Case 16 : toUnit.Prefix = Unit.Prefix.Pico : dest = "p"
+            Case 17 : toUnit.Prefix = Unit.Prefix.Femto : dest = "f"
+            Case 18 : toUnit.Prefix = Unit.Prefix.Atto : dest = "a"
+            Case 19 : toUnit.Prefix = Unit.Prefix.Zepto : dest = "z"
+            Case 20 : toUnit.Prefix = Unit.Prefix.Yocto : dest = "y"
         End Select
 
         Select Case ComboBox31.SelectedIndex
-            Case 0 : toadd.Length = Unit.UnitLength.Meter : dest &= "m"
-            Case 1 : toadd.Length = Unit.UnitLength.Angstrom : dest &= "オングストローム"
-            Case 2 : toadd.Length = Unit.UnitLength.AstronomicalUnit : dest &= "天文単位"
-            Case 3 : toadd.Length = Unit.UnitLength.Parsec : dest &= "パーセク"
-            Case 4 : toadd.Length = Unit.UnitLength.LightYear : dest &= "光年"
-            Case 5 : toadd.Length = Unit.UnitLength.Shaku : dest &= "尺"
-            Case 6 : toadd.Length = Unit.UnitLength.Sun : dest &= "寸"
-            Case 7 : toadd.Length = Unit.UnitLength.Bu : dest &= "分"
-            Case 8 : toadd.Length = Unit.UnitLength.Ken : dest &= "間"
-            Case 9 : toadd.Length = Unit.UnitLength.Ri : dest &= "里"
-            Case 10 : toadd.Length = Unit.UnitLength.Chou : dest &= "町"
-            Case 11 : toadd.Length = Unit.UnitLength.Hiro : dest &= "尋"
-            Case 12 : toadd.Length = Unit.UnitLength.Kairi : dest &= "海里"
-            Case 13 : toadd.Length = Unit.UnitLength.Yard : dest &= "ヤード"
-            Case 14 : toadd.Length = Unit.UnitLength.Foot : dest &= "フート(フィート)"
-            Case 15 : toadd.Length = Unit.UnitLength.Inch : dest &= "インチ"
-            Case 16 : toadd.Length = Unit.UnitLength.Chain : dest &= "チェーン"
-            Case 17 : toadd.Length = Unit.UnitLength.Mile : dest &= "マイル"
+            Case 0 : toUnit.Length = Unit.UnitLength.Meter : dest &= "m"
+            Case 1 : toUnit.Length = Unit.UnitLength.Angstrom : dest &= "オングストローム"
+            Case 2 : toUnit.Length = Unit.UnitLength.AstronomicalUnit : dest &= "天文単位"
+            Case 3 : toUnit.Length = Unit.UnitLength.Parsec : dest &= "パーセク"
+            Case 4 : toUnit.Length = Unit.UnitLength.LightYear : dest &= "光年"
+            Case 5 : toUnit.Length = Unit.UnitLength.Shaku : dest &= "尺"
+            Case 6 : toUnit.Length = Unit.UnitLength.Sun : dest &= "寸"
+            Case 7 : toUnit.Length = Unit.UnitLength.Bu : dest &= "分"
+            Case 8 : toUnit.Length = Unit.UnitLength.Ken : dest &= "間"
+            Case 9 : toUnit.Length = Unit.UnitLength.Ri : dest &= "里"
+            Case 10 : toUnit.Length = Unit.UnitLength.Chou : dest &= "町"
+            Case 11 : toUnit.Length = Unit.UnitLength.Hiro : dest &= "尋"
+            Case 12 : toUnit.Length = Unit.UnitLength.Kairi : dest &= "海里"
+            Case 13 : toUnit.Length = Unit.UnitLength.Yard : dest &= "ヤード"
+            Case 14 : toUnit.Length = Unit.UnitLength.Foot : dest &= "フート(フィート)"
+            Case 15 : toUnit.Length = Unit.UnitLength.Inch : dest &= "インチ"
+            Case 16 : toUnit.Length = Unit.UnitLength.Chain : dest &= "チェーン"
+            Case 17 : toUnit.Length = Unit.UnitLength.Mile : dest &= "マイル"
         End Select
 
         ' Keeps the destination text in the same length-over-time shape as the source.
         dest &= " / "
 
         Select Case ComboBox32.SelectedIndex
-            Case 0 : toadd.Time = Unit.UnitTime.Year : dest &= "年"
-            Case 1 : toadd.Time = Unit.UnitTime.Day : dest &= "日"
-            Case 2 : toadd.Time = Unit.UnitTime.Hour : dest &= "時"
-            Case 3 : toadd.Time = Unit.UnitTime.Minute : dest &= "分"
-            Case 4 : toadd.Time = Unit.UnitTime.Second : dest &= "秒"
-            Case 5 : toadd.Time = Unit.UnitTime.MilliSecond : dest &= "ミリ秒"
-            Case 6 : toadd.Time = Unit.UnitTime.MicroSecond : dest &= "マイクロ秒"
+            Case 0 : toUnit.Time = Unit.UnitTime.Year : dest &= "年"
+            Case 1 : toUnit.Time = Unit.UnitTime.Day : dest &= "日"
+            Case 2 : toUnit.Time = Unit.UnitTime.Hour : dest &= "時"
+            Case 3 : toUnit.Time = Unit.UnitTime.Minute : dest &= "分"
+            Case 4 : toUnit.Time = Unit.UnitTime.Second : dest &= "秒"
+            Case 5 : toUnit.Time = Unit.UnitTime.MilliSecond : dest &= "ミリ秒"
+            Case 6 : toUnit.Time = Unit.UnitTime.MicroSecond : dest &= "マイクロ秒"
         End Select
 
-        destval = angeru.Convert(from, toadd, srcval)
+        destval = myUnit.Convert(from, toUnit, srcval)
         src &= " = " & destval
         ' The destination's "^2" is added here, after dest is complete, to match the source side.
         ' If only one of the two is changed, the two sides of the line show different units.
